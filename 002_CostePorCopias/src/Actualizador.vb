@@ -6,8 +6,9 @@ Module Actualizador
     ' 1. Incluir la versión COMPILADA dentro del código
     ' ¡IMPORTANTE! Debes mantener esta versión sincronizada con la versión de despliegue.
     Private Const COMPILED_APP_VERSION As String = "1.0.9"
-    Dim urlVersion = "https://descargas.example/actualizaciones/version.txt"
-    Dim urlZip = "https://descargas.example/actualizaciones/actualizacion.zip"
+    Dim urlBase = If(Environment.GetEnvironmentVariable("COSTECOPIAS_ACTUALIZACIONES"), "https://descargas.example/actualizaciones")
+    Dim urlVersion = urlBase & "/version.txt"
+    Dim urlZip = urlBase & "/actualizacion.zip"
     Dim tmpZip = "actualizacion.zip"
     Dim nombreExe = "CostePorCopias.exe"
 

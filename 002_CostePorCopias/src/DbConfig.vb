@@ -4,7 +4,7 @@
 Module DbConfig
     Public ReadOnly Property ConnectionString As String
         Get
-            Return "Server=db-server.example;Uid=<db_user>;Pwd=<db_password>;Database=<database>;"
+            Return If(Environment.GetEnvironmentVariable("COSTECOPIAS_DB"), "Server=db-server.example;Uid=<db_user>;Pwd=<db_password>;Database=<database>;")
         End Get
     End Property
 End Module

@@ -33,9 +33,8 @@ Public Class Form1
             ' --- Lógica original para leer o solicitar el ID de la empresa ---
             Try
                 Dim sr As New StreamReader(pathConfig)
-                ' ReadLine returns Nothing for an empty file. The ToString call on the parameter
-                ' line then throws, the outer Catch logs it, and the method returns 0 without
-                ' prompting.
+                ' ReadLine returns Nothing for an empty file. The query then finds no company and
+                ' a new code is asked for.
                 idEmpresa = sr.ReadLine()
                 sr.Close()
 
@@ -48,7 +47,7 @@ Public Class Form1
                     dbConnection.Open()
                     Dim checkEmpresaQuery As String = "SELECT * FROM cpc_empresas WHERE cpc_empresas.actv_emp = 1 AND cpc_empresas.id_empresa_emp = @idEmpresa"
                     Dim checkEmpresaCommand As New MySqlCommand(checkEmpresaQuery, dbConnection)
-                    checkEmpresaCommand.Parameters.AddWithValue("@idEmpresa", idEmpresa.ToString)
+                    checkEmpresaCommand.Parameters.AddWithValue("@idEmpresa", idEmpresa)
                     Dim checkEmpresaDataAdapter As New MySqlDataAdapter(checkEmpresaCommand)
                     Dim checkEmpresaDataSet As New DataSet
                     checkEmpresaDataAdapter.Fill(checkEmpresaDataSet)

@@ -8,7 +8,8 @@ Imports WebDriverManager.Helpers
 
 ''' <summary>
 ''' Unlike the Konica class, the retry loops here cover only the browser start. The data is read
-''' once afterwards, and this class opens no URL before handing over the driver.
+''' once afterwards, and a reading error is thrown on to the caller. This class opens no URL before
+''' handing over the driver.
 ''' </summary>
 Public Class ModeloImpresoraRicoh
 
@@ -106,10 +107,12 @@ Public Class ModeloImpresoraRicoh
         If chromeSuccess Then
             Try
                 Dim datos As New Datos()
-                ' A reading error is logged here and does not fall back to Firefox.
+                ' A reading error is logged and thrown on, so the caller can try the printer as a
+                ' Konica. It does not fall back to Firefox.
                 datos.DatosImpresoraRicoh(Me.driver, Me.numeroIP, Me.IdEmpresa, Me.nombreEmpresa, Me.codigoEmpresa, Me.idimpresora)
             Catch ex As Exception
                 Console.WriteLine("Error al procesar datos con Chrome: " & ex.Message)
+                Throw
             Finally
                 ' The browser is closed whether the reading succeeded or threw.
                 If Me.driver IsNot Nothing Then
@@ -118,8 +121,8 @@ Public Class ModeloImpresoraRicoh
                     Me.driver = Nothing
                 End If
             End Try
-            ' Exits after the Chrome reading even if it failed, so Firefox is only a fallback for
-            ' a failed browser launch.
+            ' Exits after a Chrome reading (a failed one has been thrown on above), so Firefox is
+            ' only a fallback for a failed browser launch.
             Exit Sub
         End If
 
@@ -180,10 +183,11 @@ Public Class ModeloImpresoraRicoh
         If firefoxSuccess Then
             Try
                 Dim datos As New Datos()
-                ' As with Chrome, a reading failure is logged once and not retried.
+                ' As with Chrome, a reading failure is logged once, not retried, and thrown on.
                 datos.DatosImpresoraRicoh(Me.driver, Me.numeroIP, Me.IdEmpresa, Me.nombreEmpresa, Me.codigoEmpresa, Me.idimpresora)
             Catch ex As Exception
                 Console.WriteLine("Error al procesar datos con Firefox: " & ex.Message)
+                Throw
             Finally
                 If Me.driver IsNot Nothing Then
                     Me.driver.Quit()

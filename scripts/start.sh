@@ -1,0 +1,10 @@
+#!/usr/bin/env bash
+# Arranca CostePorCopias contra la base de datos local, las impresoras y el servidor de
+# actualizaciones de stubs/. La carpeta de trabajo es .ejecucion/ (allí queda su config.txt).
+set -euo pipefail
+cd "$(dirname "$0")/.."
+source scripts/entorno.sh
+trap parar_servidores EXIT
+dotnet build 002_CostePorCopias/src -v q
+mkdir -p .ejecucion && cd .ejecucion
+dotnet ../002_CostePorCopias/src/bin/Debug/net10.0/CostePorCopias.dll
