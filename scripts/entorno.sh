@@ -1,6 +1,7 @@
 # Prepara esta máquina para CostePorCopias: se carga con "source scripts/entorno.sh" desde la raíz.
 # Instala y arranca MariaDB, Chromium y chromedriver (paquetes de Debian), crea la base de datos con
 # schema.sql y los datos de ejemplo, arranca los servidores de stubs/ y exporta los ajustes.
+export PATH="$PATH:/usr/sbin:/sbin"
 RAIZ="$(cd "$(dirname "${BASH_SOURCE[0]}")/.." && pwd)"
 
 if ! command -v mariadbd >/dev/null || ! command -v chromedriver >/dev/null || ! command -v chromium >/dev/null; then

@@ -5,6 +5,7 @@ set -euo pipefail
 cd "$(dirname "$0")/.."
 source scripts/entorno.sh
 trap parar_servidores EXIT
-dotnet build 002_CostePorCopias/src -v q
-mkdir -p .ejecucion && cd .ejecucion
+mkdir -p .ejecucion
+dotnet build 002_CostePorCopias/src > .ejecucion/build.log || { cat .ejecucion/build.log; exit 1; }
+cd .ejecucion
 dotnet ../002_CostePorCopias/src/bin/Debug/net10.0/CostePorCopias.dll
