@@ -55,6 +55,7 @@ Public Class ActualizadorTests
             .RedirectStandardOutput = True, .RedirectStandardInput = True}
         inicio.Environment("PATH") = Path.Combine(Raiz, "stubs", "bin") & Path.PathSeparator & inicio.Environment("PATH")
         Dim hijo = Process.Start(inicio)
+        hijo.StandardInput.Close()
         Dim salida = hijo.StandardOutput.ReadToEnd()
         hijo.WaitForExit()
         Dim script = Path.Combine(AppContext.BaseDirectory, "update.bat")
