@@ -72,8 +72,10 @@ Public Class ActualizadorTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If servidor IsNot Nothing Then servidor.Kill()
-        servidor?.WaitForExit()
+        If servidor IsNot Nothing Then
+            servidor.Kill()
+            servidor.WaitForExit()
+        End If
         entorno.Dispose()
     End Sub
 End Class

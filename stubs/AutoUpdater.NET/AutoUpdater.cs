@@ -63,11 +63,12 @@ namespace AutoUpdaterDotNET
                 else
                 {
                     var item = XDocument.Parse(remoteData).Root;
+                    var baseUri = client.ResponseUri ?? uri;
                     args = new UpdateInfoEventArgs
                     {
                         CurrentVersion = (string)item.Element("version"),
-                        DownloadURL = UpdateInfoEventArgs.GetURL(client.ResponseUri ?? uri, (string)item.Element("url")),
-                        ChangelogURL = UpdateInfoEventArgs.GetURL(client.ResponseUri ?? uri, (string)item.Element("changelog")),
+                        DownloadURL = UpdateInfoEventArgs.GetURL(baseUri, (string)item.Element("url")),
+                        ChangelogURL = UpdateInfoEventArgs.GetURL(baseUri, (string)item.Element("changelog")),
                         Mandatory = new Mandatory { Value = (bool?)item.Element("mandatory") ?? false },
                     };
                     var checksum = item.Element("checksum");

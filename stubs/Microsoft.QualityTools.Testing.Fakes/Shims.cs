@@ -52,12 +52,10 @@ namespace Microsoft.QualityTools.Testing.Fakes.Shims
 
     public abstract class ShimBase
     {
+        /// <summary>The shimmed type is named by the subclass; every detour is keyed by its member instead.</summary>
         protected ShimBase(Type shimmedType)
         {
-            ShimmedType = shimmedType;
         }
-
-        internal Type ShimmedType { get; }
     }
 
     public abstract class ShimBase<T> : ShimBase where T : class
