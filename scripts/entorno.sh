@@ -29,7 +29,7 @@ export SE_OFFLINE=true
 export PATH="$RAIZ/stubs/bin:$PATH"
 export DOTNET_CLI_TELEMETRY_OPTOUT=1 DOTNET_NOLOGO=1
 
-# Servidores de stubs/: las impresoras (127.0.0.11-15 y .18, puerto 80) y las actualizaciones.
+# Servidores de stubs/: las impresoras (127.0.0.11-15, .17 y .18, puerto 80) y las actualizaciones.
 pkill -f "stubs/printers/impresoras.py" 2>/dev/null || true
 pkill -f "stubs/actualizaciones/servidor.py" 2>/dev/null || true
 python3 "$RAIZ/stubs/printers/impresoras.py" &

@@ -44,8 +44,11 @@ Module Actualizador
                 ' Rutas entre comillas simples de PowerShell: se duplican las comillas simples
                 Dim zipFilePs As String = zipFile.Replace("'", "''")
                 Dim currentDirPs As String = currentDir.Replace("'", "''")
+                ' De la versión remota solo pasan al script sus dígitos y puntos, para que el resto del texto
+                ' descargado no se ejecute como órdenes
+                Dim versionScript As String = New String(versionRemota.Where(Function(c) Char.IsDigit(c) OrElse c = "."c).ToArray())
                 Dim updateScriptContent As String = $"@echo off
-                    echo Inicio de actualizacion para version {versionRemota}
+                    echo Inicio de actualizacion para version {versionScript}
                     TIMEOUT /T 2 /NOBREAK >NUL
                     echo Descomprimiendo archivos...
                     powershell -command ""& {{Expand-Archive -Path '{zipFilePs}' -DestinationPath '{currentDirPs}' -Force}}""

@@ -79,6 +79,8 @@ Public Class Datos
                     modelo = driver.FindElement(By.XPath("/html[1]/body[1]/div[1]/div[2]/div[1]/div[1]/div[1]/div[1]/div[1]/div[1]/div[1]/div[1]/div[1]/div[1]/div[1]/div[1]/div[1]/div[1]/div[1]/dl[1]/dd[1]"))
                     Console.WriteLine(modelo.Text)
                 Catch ex2 As Exception
+                    ' No layout shows a model: the error goes on to the caller.
+                    Throw
                 End Try
             End Try
         End Try
@@ -86,8 +88,7 @@ Public Class Datos
         Try
 
             ' The match is exact and case-sensitive, so extra spaces or a different model string
-            ' fall to Case Else. If all three lookups above failed, modelo still holds the element
-            ' from an earlier call on this instance, or Nothing on the first call.
+            ' fall to Case Else.
             Select Case modelo.Text
                 Case "Aficio MP 201", "Aficio MP C3501", "Aficio MP C5501", "Aficio MP C300", "Aficio MP 171"
                     RicohWeb1(driver, numeroIP, IdEmpresa, nombreEmpresa, codigoEmpresa, idImpresora)
@@ -192,9 +193,10 @@ Public Class Datos
 
 
         Catch ex As NoSuchElementException
-            ' Colour toner is recorded as 0 when the colour bars are not on the page.
-            SqlCommand.Parameters.AddWithValue("?toner_cian_reg", 0)
-            SqlCommand.Parameters.AddWithValue("?toner_magenta_reg", 0)
+            ' Colour toner is recorded as 0 for each colour bar that is not on the page. A level
+            ' read before the missing bar is kept.
+            If Not SqlCommand.Parameters.Contains("?toner_cian_reg") Then SqlCommand.Parameters.AddWithValue("?toner_cian_reg", 0)
+            If Not SqlCommand.Parameters.Contains("?toner_magenta_reg") Then SqlCommand.Parameters.AddWithValue("?toner_magenta_reg", 0)
             SqlCommand.Parameters.AddWithValue("?toner_amarillo_reg", 0)
         End Try
 

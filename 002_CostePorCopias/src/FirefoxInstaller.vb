@@ -48,16 +48,17 @@ Public Class FirefoxInstaller
 
             ' Ejecutar el instalador de Firefox en modo silencioso
             Try
-                Dim firefoxInstallerProcess As New Process()
-                firefoxInstallerProcess.StartInfo.FileName = tempInstallerPath
-                firefoxInstallerProcess.StartInfo.Arguments = "-ms"
-                firefoxInstallerProcess.StartInfo.UseShellExecute = True
+                Using firefoxInstallerProcess As New Process()
+                    firefoxInstallerProcess.StartInfo.FileName = tempInstallerPath
+                    firefoxInstallerProcess.StartInfo.Arguments = "-ms"
+                    firefoxInstallerProcess.StartInfo.UseShellExecute = True
 
-                Console.WriteLine("Iniciando la instalación de Firefox...")
-                firefoxInstallerProcess.Start()
-                ' Blocks until the installer exits. Its exit code is not read, so success is
-                ' judged only by the file check that follows.
-                firefoxInstallerProcess.WaitForExit()
+                    Console.WriteLine("Iniciando la instalación de Firefox...")
+                    firefoxInstallerProcess.Start()
+                    ' Blocks until the installer exits. Its exit code is not read, so success is
+                    ' judged only by the file check that follows.
+                    firefoxInstallerProcess.WaitForExit()
+                End Using
                 Console.WriteLine("Instalación de Firefox completada.")
             Catch ex As Exception
                 Console.WriteLine($"Error al instalar Firefox: {ex.Message}")

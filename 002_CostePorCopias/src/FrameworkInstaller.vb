@@ -42,11 +42,13 @@ Public Module FrameworkInstaller
 
         ' Ruta estándar donde se instalan los frameworks de .NET en Windows.
         Dim programFiles As String = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles)
-        ' Presence is judged only by this exact versioned folder under Program
-        ' Files\dotnet\shared. A runtime with a different patch number than "9.0.0" counts as
-        ' missing.
-        Dim frameworkPath As String = Path.Combine(programFiles, "dotnet", "shared", FRAMEWORK_NAME, REQUIRED_FRAMEWORK_VERSION)
-        Dim runtimeInstalled As Boolean = Directory.Exists(frameworkPath)
+        ' Presence is judged by a versioned folder under Program Files\dotnet\shared. Any patch of
+        ' the required major.minor ("9.0.*") counts, since the runtime rolls forward to the latest
+        ' patch and the installer puts in the current one.
+        Dim frameworkPath As String = Path.Combine(programFiles, "dotnet", "shared", FRAMEWORK_NAME)
+        Dim patchPattern As String = REQUIRED_FRAMEWORK_VERSION.Substring(0, REQUIRED_FRAMEWORK_VERSION.LastIndexOf("."c)) & ".*"
+        Dim runtimePresent = Function() Directory.Exists(frameworkPath) AndAlso Directory.GetDirectories(frameworkPath, patchPattern).Length > 0
+        Dim runtimeInstalled As Boolean = runtimePresent()
 
         If runtimeInstalled Then
             Console.WriteLine("✅ El framework requerido ya está instalado.")
@@ -77,19 +79,20 @@ Public Module FrameworkInstaller
             Console.WriteLine("✅ Instalador descargado correctamente.")
 
             ' Ejecutar el instalador
-            Dim proceso As New Process()
-            proceso.StartInfo.FileName = installerPath
-            proceso.StartInfo.Arguments = "/install /quiet /norestart" ' Comandos para instalación silenciosa
-            proceso.StartInfo.UseShellExecute = True                  ' Necesario para ejecutar un .exe
+            Using proceso As New Process()
+                proceso.StartInfo.FileName = installerPath
+                proceso.StartInfo.Arguments = "/install /quiet /norestart" ' Comandos para instalación silenciosa
+                proceso.StartInfo.UseShellExecute = True                  ' Necesario para ejecutar un .exe
 
-            Console.WriteLine("Iniciando la instalación del framework...")
-            proceso.Start()
-            ' Blocks until the installer process ends. The exit code is not read; success is
-            ' judged by checking the folder again.
-            proceso.WaitForExit() ' Esperar a que el instalador termine
+                Console.WriteLine("Iniciando la instalación del framework...")
+                proceso.Start()
+                ' Blocks until the installer process ends. The exit code is not read; success is
+                ' judged by checking the folder again.
+                proceso.WaitForExit() ' Esperar a que el instalador termine
+            End Using
 
             ' Verificar la instalación
-            If Directory.Exists(frameworkPath) Then
+            If runtimePresent() Then
                 Console.WriteLine("✅ Instalación del framework completada. Por favor, reinicie la aplicación.")
                 Return True ' Se instaló y se necesita reinicio
             Else

@@ -201,6 +201,12 @@ Public Class ModeloImpresoraKonica
                 Me.driver = Nothing
             End If
         Else
+            ' The last Firefox attempt may have started a browser before its reading failed.
+            If Me.driver IsNot Nothing Then
+                Me.driver.Quit()
+                Me.driver.Dispose()
+                Me.driver = Nothing
+            End If
             ' Reached only after all 6 attempts failed. Nothing is thrown; the failure is only
             ' logged.
             Console.WriteLine($"?? Error grave: Fallaron todos los intentos con Chrome y Firefox para la impresora {numeroIP}.")

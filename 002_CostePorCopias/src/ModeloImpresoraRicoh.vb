@@ -149,8 +149,8 @@ Public Class ModeloImpresoraRicoh
             Try
                 firefoxRetries += 1
 
-                ' 1. Llamada ASÍNCRONA para instalar Firefox si no está presente.
-                FirefoxInstaller.InstallFirefoxIfNotPresent()
+                ' 1. Instalar Firefox si no está presente, esperando a que termine antes de lanzar el driver.
+                FirefoxInstaller.InstallFirefoxIfNotPresent().GetAwaiter().GetResult()
 
                 ' [MODIFICACIÓN] Crear un nuevo DriverManager para forzar la descarga del driver más reciente.
                 Dim driverManager As New WebDriverManager.DriverManager

@@ -47,9 +47,11 @@ Public Class ActualizadorTests
         Assert.Contains("[Error HTTP/red]", entorno.Salida.ToString())
     End Sub
 
-    <Fact>
-    Public Sub VersionNuevaDescargaLanzaElScriptYTermina()
-        Servir("1.0.10")
+    <Theory>
+    <InlineData("1.0.10", "1.0.10")>
+    <InlineData("1.1.0&echo inyectado", "1.1.0")>
+    Public Sub VersionNuevaDescargaLanzaElScriptYTermina(version As String, enElScript As String)
+        Servir(version)
         Dim programa = Path.Combine(AppContext.BaseDirectory, "CostePorCopias.dll")
         Dim inicio As New ProcessStartInfo("dotnet", {programa}) With {.WorkingDirectory = entorno.Carpeta,
             .RedirectStandardOutput = True, .RedirectStandardInput = True}
@@ -62,7 +64,8 @@ Public Class ActualizadorTests
         Try
             Assert.Equal(0, hijo.ExitCode)
             Assert.True(File.Exists(Path.Combine(AppContext.BaseDirectory, "actualizacion.zip")))
-            Assert.Contains("Inicio de actualizacion para version 1.0.10", File.ReadAllText(script))
+            Assert.Contains("Inicio de actualizacion para version " & enElScript, File.ReadAllText(script))
+            Assert.DoesNotContain("inyectado", File.ReadAllText(script))
             Assert.Contains($"cmd.exe /c {script}", salida)
             Assert.DoesNotContain("Introduce el CÓDIGO", salida)
         Finally

@@ -26,6 +26,7 @@ Public Class ImpresorasTests
 
     <Theory>
     <InlineData("127.0.0.11", "V1234500001", "Aficio MP C3501", 50, 62, 25, 100, 341, 3030, 3371, "Lista")>
+    <InlineData("127.0.0.17", "V1234500001", "Aficio MP C3501", 50, 0, 0, 100, 341, 3030, 3371, "Lista")>
     <InlineData("127.0.0.12", "W2345600002", "Aficio MP 301", 0, 0, 0, 100, 0, 4040, 4040, "Disponible")>
     <InlineData("127.0.0.13", "K3456700003", "Aficio MP 161", 0, 0, 0, 0, 0, 12345, 12345, "Atasco de papel")>
     <InlineData("127.0.0.14", "G4567800004", "MP C5503", 80, 50, 12, 100, 777, 1710, 2487, "Preparado")>

@@ -85,14 +85,22 @@ PESTANAS_1 = [e(T4 + "/table[2]/tbody/tr[1]/td[3]/a", "Estado", href=TONER),
               e(T4 + "/table[2]/tbody/tr[1]/td[7]/a", "Contador", href=CONTADOR)]
 FORM_1 = T4 + "/table[3]/tbody/tr/td[2]/form"
 BARRAS_1 = FORM_1 + "/table[3]/tbody/tr/td/table[2]/tbody/tr/td/table/tbody"
-RICOH_1 = {
-    CONFIG: pagina(*PESTANAS_1, *maquina(T4, "Aficio MP C3501", "V1234500001")),
-    TONER: pagina(*PESTANAS_1,
+
+
+def toner_1(*barras):
+    return pagina(*PESTANAS_1,
                   e(FORM_1 + "/table[2]/tbody/tr/td/table[2]/tbody/tr[2]/td[2]/table/tbody/tr/td[2]/textarea", "Lista"),
                   *[e(f"{BARRAS_1}/tr[{fila}]/td[3]/table/tbody/tr/td/img", src=PIXEL, alt=color, width=str(ancho))
-                    for fila, color, ancho in [(2, "K", 162), (6, "C", 81), (10, "M", 100), (14, "Y", 40)]]),
+                    for fila, color, ancho in barras])
+
+
+RICOH_1 = {
+    CONFIG: pagina(*PESTANAS_1, *maquina(T4, "Aficio MP C3501", "V1234500001")),
+    TONER: toner_1((2, "K", 162), (6, "C", 81), (10, "M", 100), (14, "Y", 40)),
     CONTADOR: pagina(*PESTANAS_1, *contadores(T4, {1: [3371], 3: [1000, 100, 10, 5], 5: [2000, 200, 20, 6], 7: [30]})),
 }
+# The same printer with a toner page that shows the cyan bar but not the magenta and yellow ones.
+RICOH_1_SOLO_CIAN = {**RICOH_1, TONER: toner_1((2, "K", 162), (6, "C", 81))}
 
 # --- Ricoh, layout 2 (black and white; black toner and status as text on a div page) ---
 PESTANA_ESTADO = T3 + "/table[2]/tbody/tr/td[2]/table[1]/tbody/tr/td/table/tbody/tr[1]/td/table/tbody/tr/td/a"
@@ -173,6 +181,7 @@ IMPRESORAS = {
     "127.0.0.13": RICOH_3,
     "127.0.0.14": RICOH_4,
     "127.0.0.15": KONICA,
+    "127.0.0.17": RICOH_1_SOLO_CIAN,
     "127.0.0.18": DESCONOCIDA,
 }
 
