@@ -3,7 +3,7 @@ Imports System.Net
 
 Module Actualizador
 
-    ' 1. Incluir la versión COMPILADA dentro del código
+    ' La versión COMPILADA va incluida en el código
     ' ¡IMPORTANTE! Debes mantener esta versión sincronizada con la versión de despliegue.
     Private Const COMPILED_APP_VERSION As String = "1.0.9"
     Dim urlBase = If(Environment.GetEnvironmentVariable("COSTECOPIAS_ACTUALIZACIONES"), "https://descargas.example/actualizaciones")
@@ -20,7 +20,7 @@ Module Actualizador
         Try
             Dim client As New WebClient()
 
-            ' MOSTRAR versión COMPILADA en consola (en lugar de leer de archivo)
+            ' Mostrar la versión COMPILADA en consola
             Console.WriteLine($"Versión compilada de la aplicación: {COMPILED_APP_VERSION}")
 
             ' Descargar versión remota de la aplicación
@@ -79,7 +79,6 @@ Module Actualizador
                 Environment.Exit(0)
                 Return True
             Else
-                ' Mensaje más claro con la versión de despliegue
                 Console.WriteLine($"La aplicación ya está actualizada a la versión {COMPILED_APP_VERSION}.")
             End If
 

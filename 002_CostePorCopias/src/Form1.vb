@@ -30,7 +30,7 @@ Public Class Form1
         Dim numero As Integer = 0
 
         If File.Exists(pathConfig) Then
-            ' --- Lógica original para leer o solicitar el ID de la empresa ---
+            ' --- Leer o solicitar el ID de la empresa ---
             Try
                 Dim sr As New StreamReader(pathConfig)
                 ' ReadLine returns Nothing for an empty file. The query then finds no company and
@@ -62,7 +62,7 @@ Public Class Form1
                     If todoorrecto = 0 Then
                         console.writeline("No hay empresa o se encuentra desactivada")
                         console.writeline("Contacte con Soporte Técnico: 900 00 00 00")
-                        ' Si la empresa no está activa, se solicita un nuevo ID (lógica original)
+                        ' Si la empresa no está activa, se solicita un nuevo ID
                         EscribirFicheroConfiguración()
                         Dim sr2 As New StreamReader(pathConfig)
                         idEmpresa = sr2.ReadLine()
@@ -81,7 +81,7 @@ Public Class Form1
                     End If
                 End Try
 
-                ' Si después de leer el fichero el ID sigue vacío (lógica original)
+                ' Si después de leer el fichero el ID sigue vacío
                 If String.IsNullOrEmpty(idEmpresa) Then
                     Console.WriteLine("El ID de empresa en el fichero de configuración está vacío. Pidiendo nuevo ID...")
                     EscribirFicheroConfiguración()
@@ -97,7 +97,7 @@ Public Class Form1
             End Try
 
         Else
-            ' Lógica original si el fichero de configuración no existe
+            ' Si el fichero de configuración no existe
             Console.WriteLine("El fichero de configuración no existe. Creando...")
             Try
                 ' The file must exist before EscribirFicheroConfiguración writes to it, and this

@@ -70,7 +70,6 @@ Public Class ModeloImpresoraKonica
         ' Bucle de reintentos para Chrome
         Do While Not chromeSuccess AndAlso chromeRetries < maxRetries
 
-            ' [MODIFICACIÓN CLAVE PARA MÚLTIPLES INSTANCIAS]
             ' Limpiar el driver del intento anterior si existe para evitar errores de estado.
             If Me.driver IsNot Nothing Then
                 ' Errors while closing a broken session are only logged, so a dead browser cannot
@@ -89,13 +88,13 @@ Public Class ModeloImpresoraKonica
                 ' still uses up one of the 3 attempts.
                 chromeRetries += 1
 
-                ' [MODIFICACIÓN] Usar un DriverManager nuevo por cada intento para forzar la descarga del driver más reciente.
+                ' Usar un DriverManager nuevo por cada intento para forzar la descarga del driver más reciente.
                 Dim driverManager As New WebDriverManager.DriverManager
                 driverManager.SetUpDriver(New ChromeConfig(), WebDriverManager.Helpers.VersionResolveStrategy.Latest, Architecture.Auto)
 
                 Dim chromeOptions As New ChromeOptions()
 
-                ' [MODIFICACIÓN RECOMENDADA] Añadir flags para mejorar estabilidad en ejecución concurrente.
+                ' Añadir flags para mejorar estabilidad en ejecución concurrente.
                 If Not _verNavegador Then
                     chromeOptions.AddArgument("--headless")
                     ' The off-screen position keeps the window out of view if the browser still
@@ -153,7 +152,6 @@ Public Class ModeloImpresoraKonica
 
         Do While Not firefoxSuccess AndAlso firefoxRetries < maxRetries
 
-            ' [MODIFICACIÓN CLAVE PARA MÚLTIPLES INSTANCIAS]
             ' Limpiar el driver del fallido intento anterior de Chrome o de un intento de backup anterior.
             If Me.driver IsNot Nothing Then
                 Try
@@ -171,7 +169,7 @@ Public Class ModeloImpresoraKonica
                 ' not finish at once and cannot wait for the Firefox phase to end.
                 Await FirefoxInstaller.InstallFirefoxIfNotPresent()
 
-                ' [MODIFICACIÓN] Crear un nuevo DriverManager para forzar la descarga del driver más reciente.
+                ' Crear un nuevo DriverManager para forzar la descarga del driver más reciente.
                 Dim driverManager As New WebDriverManager.DriverManager
                 driverManager.SetUpDriver(New FirefoxConfig(), WebDriverManager.Helpers.VersionResolveStrategy.Latest, Architecture.Auto)
 

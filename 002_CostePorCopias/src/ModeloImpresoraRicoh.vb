@@ -58,7 +58,6 @@ Public Class ModeloImpresoraRicoh
         ' lead to another Chrome attempt.
         Do While Not chromeSuccess AndAlso chromeRetries < maxRetries
 
-            ' [MODIFICACIÓN CLAVE PARA MÚLTIPLES INSTANCIAS]
             ' Limpiar el driver del intento anterior si existe para evitar errores de estado.
             If Me.driver IsNot Nothing Then
                 Try
@@ -75,13 +74,13 @@ Public Class ModeloImpresoraRicoh
                 ' of the 3 attempts.
                 chromeRetries += 1
 
-                ' [MODIFICACIÓN] Usar un DriverManager nuevo por cada intento para forzar la descarga del driver más reciente.
+                ' Usar un DriverManager nuevo por cada intento para forzar la descarga del driver más reciente.
                 Dim driverManager As New WebDriverManager.DriverManager
                 driverManager.SetUpDriver(New ChromeConfig(), WebDriverManager.Helpers.VersionResolveStrategy.Latest, Architecture.Auto)
 
                 Dim chromeOptions As New ChromeOptions()
 
-                ' [MODIFICACIÓN RECOMENDADA] Añadir flags para mejorar estabilidad en ejecución concurrente.
+                ' Añadir flags para mejorar estabilidad en ejecución concurrente.
                 If Not _verNavegador Then
                     chromeOptions.AddArgument("--headless")
                     ' The off-screen position keeps the window out of view if the browser still
@@ -133,7 +132,6 @@ Public Class ModeloImpresoraRicoh
 
         Do While Not firefoxSuccess AndAlso firefoxRetries < maxRetries
 
-            ' [MODIFICACIÓN CLAVE PARA MÚLTIPLES INSTANCIAS]
             ' Limpiar el driver del fallido intento anterior de Chrome o de un intento de backup anterior.
             If Me.driver IsNot Nothing Then
                 Try
@@ -149,10 +147,10 @@ Public Class ModeloImpresoraRicoh
             Try
                 firefoxRetries += 1
 
-                ' 1. Instalar Firefox si no está presente, esperando a que termine antes de lanzar el driver.
+                ' Instalar Firefox si no está presente, esperando a que termine antes de lanzar el driver.
                 FirefoxInstaller.InstallFirefoxIfNotPresent().GetAwaiter().GetResult()
 
-                ' [MODIFICACIÓN] Crear un nuevo DriverManager para forzar la descarga del driver más reciente.
+                ' Crear un nuevo DriverManager para forzar la descarga del driver más reciente.
                 Dim driverManager As New WebDriverManager.DriverManager
                 driverManager.SetUpDriver(New FirefoxConfig(), WebDriverManager.Helpers.VersionResolveStrategy.Latest, Architecture.Auto)
 

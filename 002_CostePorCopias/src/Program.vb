@@ -1,7 +1,7 @@
 Public Class Program
     <STAThread>
     Public Shared Sub Main()
-        ' 1. Intenta actualizar la aplicación si hay una nueva versión
+        ' Intenta actualizar la aplicación si hay una nueva versión
         Dim actualizado As Boolean = Actualizador.ActualizarSiEsNecesario()
 
         ' When an update was installed, this instance ends without loading any data.
