@@ -51,23 +51,23 @@ Public Class Form1
                     Dim checkEmpresaDataAdapter As New MySqlDataAdapter(checkEmpresaCommand)
                     Dim checkEmpresaDataSet As New DataSet
                     checkEmpresaDataAdapter.Fill(checkEmpresaDataSet)
-                    Dim todoorrecto As Integer = 0
+                    Dim todoCorrecto As Integer = 0
                     ' Any returned row means the company exists and is active. The row's contents
                     ' are not read.
                     For Each row As DataRow In checkEmpresaDataSet.Tables(0).Rows
-                        todoorrecto = 1
+                        todoCorrecto = 1
                         Exit For
                     Next
 
-                    If todoorrecto = 0 Then
-                        console.writeline("No hay empresa o se encuentra desactivada")
-                        console.writeline("Contacte con Soporte Técnico: 900 00 00 00")
+                    If todoCorrecto = 0 Then
+                        Console.WriteLine("No hay empresa o se encuentra desactivada")
+                        Console.WriteLine("Contacte con Soporte Técnico: 900 00 00 00")
                         ' Si la empresa no está activa, se solicita un nuevo ID
                         EscribirFicheroConfiguración()
                         Dim sr2 As New StreamReader(pathConfig)
                         idEmpresa = sr2.ReadLine()
                         sr2.Close()
-                        console.writeline(Path.GetFullPath(pathConfig))
+                        Console.WriteLine(Path.GetFullPath(pathConfig))
 
                     End If
 
@@ -188,10 +188,10 @@ Public Class Form1
     ''' model first and then Konica.
     ''' </summary>
     Public Sub CargarDatos()
-        Dim numero As Integer = CargarConfig() ' idEmpresa
+        Dim idEmpresa As Integer = CargarConfig()
 
         ' A 0 from CargarConfig means there is no usable company, so nothing is queried.
-        If numero = 0 Then
+        If idEmpresa = 0 Then
             Console.WriteLine("No se puede cargar datos sin un ID de empresa válido. Finalizando.")
             Return
         End If
@@ -204,7 +204,7 @@ Public Class Form1
 
             ' The query filters on both company and printer being active. The ID comes from an
             ' Integer, so only digits reach the SQL text.
-            Dim selectQuery As String = $"SELECT cpc_ip_empresas.ip_iemp, cpc_empresas.nombre_emp, cpc_empresas.cif_emp, cpc_ip_empresas.id_ip_iemp, cpc_ip_empresas.actv_iemp FROM cpc_ip_empresas INNER JOIN cpc_empresas ON cpc_ip_empresas.id_empresa_iemp = cpc_empresas.id_empresa_emp WHERE cpc_empresas.actv_emp = 1 AND cpc_ip_empresas.actv_iemp = 1 AND cpc_ip_empresas.id_empresa_iemp = {numero.ToString}"
+            Dim selectQuery As String = $"SELECT cpc_ip_empresas.ip_iemp, cpc_empresas.nombre_emp, cpc_empresas.cif_emp, cpc_ip_empresas.id_ip_iemp, cpc_ip_empresas.actv_iemp FROM cpc_ip_empresas INNER JOIN cpc_empresas ON cpc_ip_empresas.id_empresa_iemp = cpc_empresas.id_empresa_emp WHERE cpc_empresas.actv_emp = 1 AND cpc_ip_empresas.actv_iemp = 1 AND cpc_ip_empresas.id_empresa_iemp = {idEmpresa.ToString}"
             Dim selectCommand As New MySqlCommand(selectQuery, connection)
             Dim dataAdapter As New MySqlDataAdapter(selectCommand)
             Dim dataSet As New DataSet
@@ -263,14 +263,14 @@ Public Class Form1
 
                     ' --- Intentar procesar como Ricoh primero ---
                     Try
-                        Dim modeloRicoh As New ModeloImpresoraRicoh(printerIp, numero, nombreEmpresa, cifEmpresa, idImpresora, verNavegador)
+                        Dim modeloRicoh As New ModeloImpresoraRicoh(printerIp, idEmpresa, nombreEmpresa, cifEmpresa, idImpresora, verNavegador)
                         modeloRicoh.ExportarDatos()
                     Catch exRicoh As Exception
                         Console.WriteLine($"Error con impresora Ricoh {printerIp}: {exRicoh.Message}. Intentando como Konica...")
 
                         ' --- Si falla como Ricoh, intentar como Konica ---
                         Try
-                            Dim modeloKonica As New ModeloImpresoraKonica(printerIp, numero, nombreEmpresa, cifEmpresa, idImpresora, verNavegador)
+                            Dim modeloKonica As New ModeloImpresoraKonica(printerIp, idEmpresa, nombreEmpresa, cifEmpresa, idImpresora, verNavegador)
                             modeloKonica.ExportarDatos()
                         Catch exKonica As Exception
                             Console.WriteLine($"Error con impresora Konica {printerIp}: {exKonica.Message}. No se pudo procesar esta impresora.")
