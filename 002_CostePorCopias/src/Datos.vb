@@ -618,26 +618,22 @@ Public Class Datos
             ' The Konica bar width is read as a percentage string: "75%" becomes 75. Any other
             ' text in the attribute makes Integer.Parse throw. That is not a MySqlException, so it
             ' leaves this sub.
-            Dim valorSinSigno = cian.GetAttribute("width").ToString().Replace("%", "")
-            SqlCommand.Parameters.AddWithValue("?toner_cian_reg", Integer.Parse(valorSinSigno))
+            SqlCommand.Parameters.AddWithValue("?toner_cian_reg", Integer.Parse(cian.GetAttribute("width").ToString().Replace("%", "")))
 
             'magenta
             magenta = driver.FindElement(By.XPath("/html/body/div[1]/div[4]/table/tbody/tr[3]/td[2]/table"))
             Console.WriteLine("Tóner de magenta: " + magenta.GetAttribute("width").ToString() + vbCrLf)
-            Dim valorSinSigno2 = magenta.GetAttribute("width").ToString().Replace("%", "")
-            SqlCommand.Parameters.AddWithValue("?toner_magenta_reg", Integer.Parse(valorSinSigno2))
+            SqlCommand.Parameters.AddWithValue("?toner_magenta_reg", Integer.Parse(magenta.GetAttribute("width").ToString().Replace("%", "")))
 
             'amarillo
             amarillo = driver.FindElement(By.XPath("/html/body/div[1]/div[4]/table/tbody/tr[4]/td[2]/table"))
             Console.WriteLine("Tóner de amarillo: " + amarillo.GetAttribute("width").ToString() + vbCrLf)
-            Dim valorSinSigno3 = amarillo.GetAttribute("width").ToString().Replace("%", "")
-            SqlCommand.Parameters.AddWithValue("?toner_amarillo_reg", Integer.Parse(valorSinSigno3))
+            SqlCommand.Parameters.AddWithValue("?toner_amarillo_reg", Integer.Parse(amarillo.GetAttribute("width").ToString().Replace("%", "")))
 
             'negro
             negro = driver.FindElement(By.XPath("/html/body/div[1]/div[4]/table/tbody/tr[5]/td[2]/table"))
             Console.WriteLine("Tóner de negro: " + negro.GetAttribute("width").ToString() + vbCrLf)
-            Dim valorSinSigno4 = negro.GetAttribute("width").ToString().Replace("%", "")
-            SqlCommand.Parameters.AddWithValue("?toner_negro_reg", Integer.Parse(valorSinSigno4))
+            SqlCommand.Parameters.AddWithValue("?toner_negro_reg", Integer.Parse(negro.GetAttribute("width").ToString().Replace("%", "")))
 
             ' Copias
 
