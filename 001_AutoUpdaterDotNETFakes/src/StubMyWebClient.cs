@@ -459,8 +459,7 @@ namespace AutoUpdaterDotNET.Fakes
                 var hook = ((IStubObservable)this).InstanceObserver;
                 if (hook != null)
                 {
-                    // The false argument binds the setter instead of the getter, so the observer
-                    // sees the assigned value.
+                    // The true argument binds the getter.
                     var ___delegate = (FakesDelegates.Func<System.ComponentModel.ISite>)StubRuntime.BindProperty(typeof(FakesDelegates.Func<System.ComponentModel.ISite>), this, typeof(System.ComponentModel.Component), "Site", true, typeof(System.ComponentModel.ISite));
                     hook.Enter(typeof(System.ComponentModel.Component), ___delegate);
                 }
@@ -480,6 +479,7 @@ namespace AutoUpdaterDotNET.Fakes
                 var hook = ((IStubObservable)this).InstanceObserver;
                 if (hook != null)
                 {
+                    // The false argument binds the setter, and the observer gets the assigned value.
                     var ___delegate = (FakesDelegates.Action<System.ComponentModel.ISite>)StubRuntime.BindProperty(typeof(FakesDelegates.Action<System.ComponentModel.ISite>), this, typeof(System.ComponentModel.Component), "Site", false, typeof(System.ComponentModel.ISite));
                     hook.Enter(typeof(System.ComponentModel.Component), ___delegate, value);
                 }
