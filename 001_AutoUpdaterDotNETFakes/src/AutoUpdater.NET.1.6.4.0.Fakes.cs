@@ -31,7 +31,7 @@ namespace AutoUpdaterDotNET.Fakes
                 // Event add accessors are public static methods named add_<Event>, so the event
                 // subscription itself can be detoured. The void return and the single handler
                 // parameter must match the accessor exactly.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicStatic((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "add_ApplicationExitEvent", typeof(void), new System.Type[] {
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicStatic(value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "add_ApplicationExitEvent", typeof(void), new System.Type[] {
                             typeof(global::AutoUpdaterDotNET.AutoUpdater.ApplicationExitEventHandler)});
             }
         }
@@ -46,7 +46,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // This detours unsubscription separately from subscription, so a test may replace
                 // one accessor and leave the other real.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicStatic((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "remove_ApplicationExitEvent", typeof(void), new System.Type[] {
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicStatic(value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "remove_ApplicationExitEvent", typeof(void), new System.Type[] {
                             typeof(global::AutoUpdaterDotNET.AutoUpdater.ApplicationExitEventHandler)});
             }
         }
@@ -94,7 +94,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // This detours subscription to CheckForUpdateEvent; the parameter type must be
                 // CheckForUpdateEventHandler.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicStatic((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "add_CheckForUpdateEvent", typeof(void), new System.Type[] {
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicStatic(value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "add_CheckForUpdateEvent", typeof(void), new System.Type[] {
                             typeof(global::AutoUpdaterDotNET.AutoUpdater.CheckForUpdateEventHandler)});
             }
         }
@@ -107,7 +107,7 @@ namespace AutoUpdaterDotNET.Fakes
             [Microsoft.QualityTools.Testing.Fakes.Shims.ShimMethodAttribute("remove_CheckForUpdateEvent", 24)]
             set
             {
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicStatic((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "remove_CheckForUpdateEvent", typeof(void), new System.Type[] {
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicStatic(value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "remove_CheckForUpdateEvent", typeof(void), new System.Type[] {
                             typeof(global::AutoUpdaterDotNET.AutoUpdater.CheckForUpdateEventHandler)});
             }
         }
@@ -125,7 +125,7 @@ namespace AutoUpdaterDotNET.Fakes
                 // is Static (8) | Public (16), and public instance members use 20, which is
                 // Instance (4) | Public (16). If the attribute and the SetShim call disagree, the
                 // shim would point at a different member than the one registered.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicStatic((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "CheckUpdate", typeof(object), new System.Type[] {
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicStatic(value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "CheckUpdate", typeof(object), new System.Type[] {
                             typeof(System.Reflection.Assembly)});
             }
         }
@@ -140,7 +140,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // The replacement must return bool to match DownloadUpdate, and it is handed the
                 // same UpdateInfoEventArgs the caller passed.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicStatic((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "DownloadUpdate", typeof(bool), new System.Type[] {
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicStatic(value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "DownloadUpdate", typeof(bool), new System.Type[] {
                             typeof(global::AutoUpdaterDotNET.UpdateInfoEventArgs)});
             }
         }
@@ -155,7 +155,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // An empty type array selects the parameterless Exit. The setter has no getter, so
                 // a shim that has been set cannot be read back.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicStatic((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "Exit", typeof(void), new System.Type[0]);
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicStatic(value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "Exit", typeof(void), new System.Type[0]);
             }
         }
         
@@ -169,7 +169,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // The Type parameter comes after the Assembly in this array, matching the
                 // two-argument signature of GetAttribute.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicStatic((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "GetAttribute", typeof(System.Attribute), new System.Type[] {
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicStatic(value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "GetAttribute", typeof(System.Attribute), new System.Type[] {
                             typeof(System.Reflection.Assembly),
                             typeof(System.Type)});
             }
@@ -183,7 +183,7 @@ namespace AutoUpdaterDotNET.Fakes
             [Microsoft.QualityTools.Testing.Fakes.Shims.ShimMethodAttribute("GetUserAgent", 40)]
             set
             {
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicStatic((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "GetUserAgent", typeof(string), new System.Type[0]);
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicStatic(value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "GetUserAgent", typeof(string), new System.Type[0]);
             }
         }
         
@@ -197,7 +197,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // The replacement must return a MyWebClient, so it can hand back a prepared client
                 // instead of one that reaches the network.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicStatic((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "GetWebClient", typeof(global::AutoUpdaterDotNET.MyWebClient), new System.Type[] {
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicStatic(value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "GetWebClient", typeof(global::AutoUpdaterDotNET.MyWebClient), new System.Type[] {
                             typeof(System.Uri),
                             typeof(global::AutoUpdaterDotNET.IAuthentication)});
             }
@@ -213,7 +213,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // This detours subscription to ParseUpdateInfoEvent; the parameter type must be
                 // ParseUpdateInfoHandler.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicStatic((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "add_ParseUpdateInfoEvent", typeof(void), new System.Type[] {
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicStatic(value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "add_ParseUpdateInfoEvent", typeof(void), new System.Type[] {
                             typeof(global::AutoUpdaterDotNET.AutoUpdater.ParseUpdateInfoHandler)});
             }
         }
@@ -226,7 +226,7 @@ namespace AutoUpdaterDotNET.Fakes
             [Microsoft.QualityTools.Testing.Fakes.Shims.ShimMethodAttribute("remove_ParseUpdateInfoEvent", 24)]
             set
             {
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicStatic((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "remove_ParseUpdateInfoEvent", typeof(void), new System.Type[] {
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicStatic(value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "remove_ParseUpdateInfoEvent", typeof(void), new System.Type[] {
                             typeof(global::AutoUpdaterDotNET.AutoUpdater.ParseUpdateInfoHandler)});
             }
         }
@@ -241,7 +241,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // The DateTime reaches the replacement unchanged, so a test can check the
                 // scheduled time without a real timer starting.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicStatic((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "SetTimer", typeof(void), new System.Type[] {
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicStatic(value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "SetTimer", typeof(void), new System.Type[] {
                             typeof(System.DateTime)});
             }
         }
@@ -255,7 +255,7 @@ namespace AutoUpdaterDotNET.Fakes
             set
             {
                 // Replacing ShowError lets the exception be captured instead of shown.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicStatic((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "ShowError", typeof(void), new System.Type[] {
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicStatic(value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "ShowError", typeof(void), new System.Type[] {
                             typeof(System.Exception)});
             }
         }
@@ -270,7 +270,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // ShowUpdateForm is public, so it is registered with the public-static call and
                 // flag 24.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicStatic((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "ShowUpdateForm", typeof(void), new System.Type[] {
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicStatic(value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "ShowUpdateForm", typeof(void), new System.Type[] {
                             typeof(global::AutoUpdaterDotNET.UpdateInfoEventArgs)});
             }
         }
@@ -285,7 +285,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // This registers the one-argument Start overload; StartStringAssembly and
                 // StartStringNetworkCredentialAssembly register the others under the same name.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicStatic((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "Start", typeof(void), new System.Type[] {
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicStatic(value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "Start", typeof(void), new System.Type[] {
                             typeof(System.Reflection.Assembly)});
             }
         }
@@ -301,7 +301,7 @@ namespace AutoUpdaterDotNET.Fakes
                 // Three Start overloads share the name "Start", so only this parameter-type array
                 // tells them apart. Each array must list exactly the overload's parameter types,
                 // in order.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicStatic((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "Start", typeof(void), new System.Type[] {
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicStatic(value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "Start", typeof(void), new System.Type[] {
                             typeof(string),
                             typeof(System.Reflection.Assembly)});
             }
@@ -317,7 +317,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // The order string, NetworkCredential, Assembly must match the overload's
                 // signature. Swapping two entries would target no method or the wrong one.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicStatic((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "Start", typeof(void), new System.Type[] {
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicStatic(value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "Start", typeof(void), new System.Type[] {
                             typeof(string),
                             typeof(System.Net.NetworkCredential),
                             typeof(System.Reflection.Assembly)});
@@ -334,7 +334,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // StartUpdate takes object, so the replacement receives an untyped argument and
                 // must return bool.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicStatic((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "StartUpdate", typeof(bool), new System.Type[] {
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicStatic(value, typeof(global::AutoUpdaterDotNET.AutoUpdater), "StartUpdate", typeof(bool), new System.Type[] {
                             typeof(object)});
             }
         }
@@ -350,7 +350,7 @@ namespace AutoUpdaterDotNET.Fakes
                 // This replaces the type's static constructor, ".cctor", which has no parameters
                 // and no return value. Set it before anything first touches AutoUpdater, or the
                 // real static initialisation will already have run.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicStatic((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater), ".cctor", typeof(void), new System.Type[0]);
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicStatic(value, typeof(global::AutoUpdaterDotNET.AutoUpdater), ".cctor", typeof(void), new System.Type[0]);
             }
         }
         
@@ -387,7 +387,7 @@ namespace AutoUpdaterDotNET.Fakes
                     // Uncurrify turns the shim delegate, which has no instance argument, into one
                     // that takes the ApplicationExitEventHandler instance first. Passing
                     // base.Instance limits the detour to that single delegate object.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((System.Delegate)
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(
                                 Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.AutoUpdater.ApplicationExitEventHandler, System.AsyncCallback, object, System.IAsyncResult>(value), typeof(global::AutoUpdaterDotNET.AutoUpdater.ApplicationExitEventHandler), base.Instance, "BeginInvoke", typeof(System.IAsyncResult), new System.Type[] {
                                 typeof(System.AsyncCallback),
                                 typeof(object)});
@@ -462,7 +462,7 @@ namespace AutoUpdaterDotNET.Fakes
                     // A null instance is passed because a constructor shim applies to every
                     // construction of the delegate type. The shim receives the new delegate plus
                     // the (object, IntPtr) pair a delegate constructor takes.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater.ApplicationExitEventHandler), null, ".ctor", typeof(void), new System.Type[] {
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.AutoUpdater.ApplicationExitEventHandler), null, ".ctor", typeof(void), new System.Type[] {
                                 typeof(object),
                                 typeof(System.IntPtr)});
                 }
@@ -478,7 +478,7 @@ namespace AutoUpdaterDotNET.Fakes
                 {
                     // The Uncurrify type arguments must match the delegate type and EndInvoke's
                     // single IAsyncResult parameter.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((System.Delegate)
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(
                                 Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.AutoUpdater.ApplicationExitEventHandler, System.IAsyncResult>(value), typeof(global::AutoUpdaterDotNET.AutoUpdater.ApplicationExitEventHandler), base.Instance, "EndInvoke", typeof(void), new System.Type[] {
                                 typeof(System.IAsyncResult)});
                 }
@@ -494,7 +494,7 @@ namespace AutoUpdaterDotNET.Fakes
                 {
                     // Invoke on ApplicationExitEventHandler takes no arguments, hence the empty
                     // type array.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((System.Delegate)
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(
                                 Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.AutoUpdater.ApplicationExitEventHandler>(value), typeof(global::AutoUpdaterDotNET.AutoUpdater.ApplicationExitEventHandler), base.Instance, "Invoke", typeof(void), new System.Type[0]);
                 }
             }
@@ -517,7 +517,7 @@ namespace AutoUpdaterDotNET.Fakes
                         // ApplicationExitEventHandler, unlike the per-instance setters that pass
                         // base.Instance. The delegate therefore takes the instance as its first
                         // parameter, and no Uncurrify is needed.
-                        Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater.ApplicationExitEventHandler), null, "BeginInvoke", typeof(System.IAsyncResult), new System.Type[] {
+                        Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.AutoUpdater.ApplicationExitEventHandler), null, "BeginInvoke", typeof(System.IAsyncResult), new System.Type[] {
                                     typeof(System.AsyncCallback),
                                     typeof(object)});
                     }
@@ -531,7 +531,7 @@ namespace AutoUpdaterDotNET.Fakes
                     [Microsoft.QualityTools.Testing.Fakes.Shims.ShimMethodAttribute("EndInvoke", 20)]
                     set
                     {
-                        Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater.ApplicationExitEventHandler), null, "EndInvoke", typeof(void), new System.Type[] {
+                        Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.AutoUpdater.ApplicationExitEventHandler), null, "EndInvoke", typeof(void), new System.Type[] {
                                     typeof(System.IAsyncResult)});
                     }
                 }
@@ -546,7 +546,7 @@ namespace AutoUpdaterDotNET.Fakes
                     {
                         // The delegate for all instances receives the handler being invoked,
                         // because no single instance is fixed.
-                        Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater.ApplicationExitEventHandler), null, "Invoke", typeof(void), new System.Type[0]);
+                        Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.AutoUpdater.ApplicationExitEventHandler), null, "Invoke", typeof(void), new System.Type[0]);
                     }
                 }
             }
@@ -580,7 +580,7 @@ namespace AutoUpdaterDotNET.Fakes
                     // The CheckForUpdateEventHandler BeginInvoke has the UpdateInfoEventArgs
                     // argument before the callback and state, and the type list follows that
                     // order.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((System.Delegate)
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(
                                 Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.AutoUpdater.CheckForUpdateEventHandler, global::AutoUpdaterDotNET.UpdateInfoEventArgs, System.AsyncCallback, object, System.IAsyncResult>(value), typeof(global::AutoUpdaterDotNET.AutoUpdater.CheckForUpdateEventHandler), base.Instance, "BeginInvoke", typeof(System.IAsyncResult), new System.Type[] {
                                 typeof(global::AutoUpdaterDotNET.UpdateInfoEventArgs),
                                 typeof(System.AsyncCallback),
@@ -647,7 +647,7 @@ namespace AutoUpdaterDotNET.Fakes
                 {
                     // A null instance applies this constructor shim to every
                     // CheckForUpdateEventHandler that is created.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater.CheckForUpdateEventHandler), null, ".ctor", typeof(void), new System.Type[] {
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.AutoUpdater.CheckForUpdateEventHandler), null, ".ctor", typeof(void), new System.Type[] {
                                 typeof(object),
                                 typeof(System.IntPtr)});
                 }
@@ -661,7 +661,7 @@ namespace AutoUpdaterDotNET.Fakes
                 [Microsoft.QualityTools.Testing.Fakes.Shims.ShimMethodAttribute("EndInvoke", 20)]
                 set
                 {
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((System.Delegate)
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(
                                 Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.AutoUpdater.CheckForUpdateEventHandler, System.IAsyncResult>(value), typeof(global::AutoUpdaterDotNET.AutoUpdater.CheckForUpdateEventHandler), base.Instance, "EndInvoke", typeof(void), new System.Type[] {
                                 typeof(System.IAsyncResult)});
                 }
@@ -677,7 +677,7 @@ namespace AutoUpdaterDotNET.Fakes
                 {
                     // Only the delegate held in base.Instance is detoured. Other
                     // CheckForUpdateEventHandler objects still run their real target.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((System.Delegate)
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(
                                 Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.AutoUpdater.CheckForUpdateEventHandler, global::AutoUpdaterDotNET.UpdateInfoEventArgs>(value), typeof(global::AutoUpdaterDotNET.AutoUpdater.CheckForUpdateEventHandler), base.Instance, "Invoke", typeof(void), new System.Type[] {
                                 typeof(global::AutoUpdaterDotNET.UpdateInfoEventArgs)});
                 }
@@ -698,7 +698,7 @@ namespace AutoUpdaterDotNET.Fakes
                     set
                     {
                         // A null instance applies this detour to every CheckForUpdateEventHandler.
-                        Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater.CheckForUpdateEventHandler), null, "BeginInvoke", typeof(System.IAsyncResult), new System.Type[] {
+                        Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.AutoUpdater.CheckForUpdateEventHandler), null, "BeginInvoke", typeof(System.IAsyncResult), new System.Type[] {
                                     typeof(global::AutoUpdaterDotNET.UpdateInfoEventArgs),
                                     typeof(System.AsyncCallback),
                                     typeof(object)});
@@ -713,7 +713,7 @@ namespace AutoUpdaterDotNET.Fakes
                     [Microsoft.QualityTools.Testing.Fakes.Shims.ShimMethodAttribute("EndInvoke", 20)]
                     set
                     {
-                        Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater.CheckForUpdateEventHandler), null, "EndInvoke", typeof(void), new System.Type[] {
+                        Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.AutoUpdater.CheckForUpdateEventHandler), null, "EndInvoke", typeof(void), new System.Type[] {
                                     typeof(System.IAsyncResult)});
                     }
                 }
@@ -728,7 +728,7 @@ namespace AutoUpdaterDotNET.Fakes
                     {
                         // This detours Invoke on every CheckForUpdateEventHandler. The replacement
                         // receives the handler first, then the UpdateInfoEventArgs.
-                        Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater.CheckForUpdateEventHandler), null, "Invoke", typeof(void), new System.Type[] {
+                        Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.AutoUpdater.CheckForUpdateEventHandler), null, "Invoke", typeof(void), new System.Type[] {
                                     typeof(global::AutoUpdaterDotNET.UpdateInfoEventArgs)});
                     }
                 }
@@ -763,7 +763,7 @@ namespace AutoUpdaterDotNET.Fakes
                     // ParseUpdateInfoHandler takes ParseUpdateInfoEventArgs, not
                     // UpdateInfoEventArgs, so its type list differs from the check-for-update
                     // handler.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((System.Delegate)
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(
                                 Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.AutoUpdater.ParseUpdateInfoHandler, global::AutoUpdaterDotNET.ParseUpdateInfoEventArgs, System.AsyncCallback, object, System.IAsyncResult>(value), typeof(global::AutoUpdaterDotNET.AutoUpdater.ParseUpdateInfoHandler), base.Instance, "BeginInvoke", typeof(System.IAsyncResult), new System.Type[] {
                                 typeof(global::AutoUpdaterDotNET.ParseUpdateInfoEventArgs),
                                 typeof(System.AsyncCallback),
@@ -829,7 +829,7 @@ namespace AutoUpdaterDotNET.Fakes
                 {
                     // A null instance applies this constructor shim to every
                     // ParseUpdateInfoHandler that is created.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater.ParseUpdateInfoHandler), null, ".ctor", typeof(void), new System.Type[] {
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.AutoUpdater.ParseUpdateInfoHandler), null, ".ctor", typeof(void), new System.Type[] {
                                 typeof(object),
                                 typeof(System.IntPtr)});
                 }
@@ -843,7 +843,7 @@ namespace AutoUpdaterDotNET.Fakes
                 [Microsoft.QualityTools.Testing.Fakes.Shims.ShimMethodAttribute("EndInvoke", 20)]
                 set
                 {
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((System.Delegate)
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(
                                 Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.AutoUpdater.ParseUpdateInfoHandler, System.IAsyncResult>(value), typeof(global::AutoUpdaterDotNET.AutoUpdater.ParseUpdateInfoHandler), base.Instance, "EndInvoke", typeof(void), new System.Type[] {
                                 typeof(System.IAsyncResult)});
                 }
@@ -858,7 +858,7 @@ namespace AutoUpdaterDotNET.Fakes
                 set
                 {
                     // Only the wrapped ParseUpdateInfoHandler is detoured by this setter.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((System.Delegate)
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(
                                 Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.AutoUpdater.ParseUpdateInfoHandler, global::AutoUpdaterDotNET.ParseUpdateInfoEventArgs>(value), typeof(global::AutoUpdaterDotNET.AutoUpdater.ParseUpdateInfoHandler), base.Instance, "Invoke", typeof(void), new System.Type[] {
                                 typeof(global::AutoUpdaterDotNET.ParseUpdateInfoEventArgs)});
                 }
@@ -878,7 +878,7 @@ namespace AutoUpdaterDotNET.Fakes
                     [Microsoft.QualityTools.Testing.Fakes.Shims.ShimMethodAttribute("BeginInvoke", 20)]
                     set
                     {
-                        Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater.ParseUpdateInfoHandler), null, "BeginInvoke", typeof(System.IAsyncResult), new System.Type[] {
+                        Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.AutoUpdater.ParseUpdateInfoHandler), null, "BeginInvoke", typeof(System.IAsyncResult), new System.Type[] {
                                     typeof(global::AutoUpdaterDotNET.ParseUpdateInfoEventArgs),
                                     typeof(System.AsyncCallback),
                                     typeof(object)});
@@ -893,7 +893,7 @@ namespace AutoUpdaterDotNET.Fakes
                     [Microsoft.QualityTools.Testing.Fakes.Shims.ShimMethodAttribute("EndInvoke", 20)]
                     set
                     {
-                        Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater.ParseUpdateInfoHandler), null, "EndInvoke", typeof(void), new System.Type[] {
+                        Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.AutoUpdater.ParseUpdateInfoHandler), null, "EndInvoke", typeof(void), new System.Type[] {
                                     typeof(System.IAsyncResult)});
                     }
                 }
@@ -908,7 +908,7 @@ namespace AutoUpdaterDotNET.Fakes
                     {
                         // This detours Invoke on every ParseUpdateInfoHandler; the handler itself
                         // is passed first.
-                        Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((System.Delegate)value, typeof(global::AutoUpdaterDotNET.AutoUpdater.ParseUpdateInfoHandler), null, "Invoke", typeof(void), new System.Type[] {
+                        Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.AutoUpdater.ParseUpdateInfoHandler), null, "Invoke", typeof(void), new System.Type[] {
                                     typeof(global::AutoUpdaterDotNET.ParseUpdateInfoEventArgs)});
                     }
                 }

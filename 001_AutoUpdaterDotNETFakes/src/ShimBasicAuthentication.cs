@@ -103,7 +103,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // A null instance argument registers the constructor shim for all instances. The
                 // Type array with two strings picks out the (string, string) overload.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)value, typeof(global::AutoUpdaterDotNET.BasicAuthentication), null, ".ctor", typeof(void), new global::System.Type[]{typeof(global::System.String), typeof(global::System.String)});
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.BasicAuthentication), null, ".ctor", typeof(void), new global::System.Type[]{typeof(global::System.String), typeof(global::System.String)});
             }
         }
         
@@ -123,7 +123,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // Uncurrify turns the parameterless Func into one that takes the instance. Passing
                 // Instance limits the replacement to the wrapped object only.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicInstance((global::System.Delegate)Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.BasicAuthentication, global::System.String>(value), typeof(global::AutoUpdaterDotNET.BasicAuthentication), Instance, "get_Password", typeof(global::System.String), new global::System.Type[0]);
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.BasicAuthentication, global::System.String>(value), typeof(global::AutoUpdaterDotNET.BasicAuthentication), Instance, "get_Password", typeof(global::System.String), new global::System.Type[0]);
             }
         }
 
@@ -143,7 +143,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // The empty Type array picks the parameterless ToString, so no overload with
                 // parameters is redirected.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.BasicAuthentication, global::System.String>(value), typeof(global::AutoUpdaterDotNET.BasicAuthentication), Instance, "ToString", typeof(global::System.String), new global::System.Type[0]);
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.BasicAuthentication, global::System.String>(value), typeof(global::AutoUpdaterDotNET.BasicAuthentication), Instance, "ToString", typeof(global::System.String), new global::System.Type[0]);
             }
         }
 
@@ -163,7 +163,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // This detour covers only the wrapped instance. Other BasicAuthentication objects
                 // keep their real Username getter unless AllInstances is used.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicInstance((global::System.Delegate)Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.BasicAuthentication, global::System.String>(value), typeof(global::AutoUpdaterDotNET.BasicAuthentication), Instance, "get_Username", typeof(global::System.String), new global::System.Type[0]);
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.BasicAuthentication, global::System.String>(value), typeof(global::AutoUpdaterDotNET.BasicAuthentication), Instance, "get_Username", typeof(global::System.String), new global::System.Type[0]);
             }
         }
 
@@ -188,7 +188,7 @@ namespace AutoUpdaterDotNET.Fakes
                 {
                     // MakeByRefType is required because Apply takes MyWebClient by reference. A
                     // plain typeof would match no method.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)value, typeof(global::AutoUpdaterDotNET.BasicAuthentication), null, "Apply", typeof(void), new global::System.Type[]{typeof(AutoUpdaterDotNET.MyWebClient).MakeByRefType()});
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.BasicAuthentication), null, "Apply", typeof(void), new global::System.Type[]{typeof(AutoUpdaterDotNET.MyWebClient).MakeByRefType()});
                 }
             }
             
@@ -209,7 +209,7 @@ namespace AutoUpdaterDotNET.Fakes
                     // Registering the getter as non-public mirrors the per-instance PasswordGet. A
                     // per-instance shim on the same object is expected to take precedence over
                     // this one.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicInstance((global::System.Delegate)value, typeof(global::AutoUpdaterDotNET.BasicAuthentication), null, "get_Password", typeof(global::System.String), new global::System.Type[0]);
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicInstance(value, typeof(global::AutoUpdaterDotNET.BasicAuthentication), null, "get_Password", typeof(global::System.String), new global::System.Type[0]);
                 }
             }
 
@@ -228,7 +228,7 @@ namespace AutoUpdaterDotNET.Fakes
                 {
                     // Passing null as the instance redirects ToString on every
                     // BasicAuthentication, including objects created before this was set.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)value, typeof(global::AutoUpdaterDotNET.BasicAuthentication), null, "ToString", typeof(global::System.String), new global::System.Type[0]);
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.BasicAuthentication), null, "ToString", typeof(global::System.String), new global::System.Type[0]);
                 }
             }
 
@@ -248,7 +248,7 @@ namespace AutoUpdaterDotNET.Fakes
                 {
                     // The getter is looked up as non-public with no parameters and a string return
                     // type. A mismatch in any of these would make the lookup fail.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicInstance((global::System.Delegate)value, typeof(global::AutoUpdaterDotNET.BasicAuthentication), null, "get_Username", typeof(global::System.String), new global::System.Type[0]);
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicInstance(value, typeof(global::AutoUpdaterDotNET.BasicAuthentication), null, "get_Username", typeof(global::System.String), new global::System.Type[0]);
                 }
             }
         }

@@ -78,7 +78,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // An empty Type array selects the parameterless constructor, and the null instance
                 // means the shim applies to every construction.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)value, typeof(global::AutoUpdaterDotNET.CheckSum), null, ".ctor", typeof(void), new global::System.Type[0]);
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.CheckSum), null, ".ctor", typeof(void), new global::System.Type[0]);
             }
         }
         
@@ -98,7 +98,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // Uncurrify adapts a Func that takes no arguments into one that takes the
                 // instance, and Instance restricts the detour to this object.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.CheckSum, global::System.String>(value), typeof(global::AutoUpdaterDotNET.CheckSum), Instance, "get_HashingAlgorithm", typeof(global::System.String), new global::System.Type[0]);
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.CheckSum, global::System.String>(value), typeof(global::AutoUpdaterDotNET.CheckSum), Instance, "get_HashingAlgorithm", typeof(global::System.String), new global::System.Type[0]);
             }
         }
         
@@ -118,7 +118,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // The Type array holding a string tells the setter apart from the getter, which
                 // has the same name base but no parameters.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.CheckSum, global::System.String>(value), typeof(global::AutoUpdaterDotNET.CheckSum), Instance, "set_HashingAlgorithm", typeof(void), new global::System.Type[]{typeof(global::System.String)});
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.CheckSum, global::System.String>(value), typeof(global::AutoUpdaterDotNET.CheckSum), Instance, "set_HashingAlgorithm", typeof(void), new global::System.Type[]{typeof(global::System.String)});
             }
         }
 
@@ -137,7 +137,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // The return type given here must be string to match get_Value, or the runtime
                 // will not find the method.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.CheckSum, global::System.String>(value), typeof(global::AutoUpdaterDotNET.CheckSum), Instance, "get_Value", typeof(global::System.String), new global::System.Type[0]);
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.CheckSum, global::System.String>(value), typeof(global::AutoUpdaterDotNET.CheckSum), Instance, "get_Value", typeof(global::System.String), new global::System.Type[0]);
             }
         }
         
@@ -157,7 +157,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // The one string parameter selects set_Value, and the void return type marks it as
                 // the setter.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.CheckSum, global::System.String>(value), typeof(global::AutoUpdaterDotNET.CheckSum), Instance, "set_Value", typeof(void), new global::System.Type[]{typeof(global::System.String)});
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.CheckSum, global::System.String>(value), typeof(global::AutoUpdaterDotNET.CheckSum), Instance, "set_Value", typeof(void), new global::System.Type[]{typeof(global::System.String)});
             }
         }
 
@@ -181,7 +181,7 @@ namespace AutoUpdaterDotNET.Fakes
                 {
                     // Because the delegate already takes the instance, it is registered without
                     // Uncurrify.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)value, typeof(global::AutoUpdaterDotNET.CheckSum), null, "get_HashingAlgorithm", typeof(global::System.String), new global::System.Type[0]);
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.CheckSum), null, "get_HashingAlgorithm", typeof(global::System.String), new global::System.Type[0]);
                 }
             }
             
@@ -201,7 +201,7 @@ namespace AutoUpdaterDotNET.Fakes
                 {
                     // This redirects set_HashingAlgorithm for all CheckSum objects as long as the
                     // shim context is active.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)value, typeof(global::AutoUpdaterDotNET.CheckSum), null, "set_HashingAlgorithm", typeof(void), new global::System.Type[]{typeof(global::System.String)});
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.CheckSum), null, "set_HashingAlgorithm", typeof(void), new global::System.Type[]{typeof(global::System.String)});
                 }
             }
 
@@ -220,7 +220,7 @@ namespace AutoUpdaterDotNET.Fakes
                 {
                     // The runtime resolves get_Value by its name, its string return type and an
                     // empty parameter list.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)value, typeof(global::AutoUpdaterDotNET.CheckSum), null, "get_Value", typeof(global::System.String), new global::System.Type[0]);
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.CheckSum), null, "get_Value", typeof(global::System.String), new global::System.Type[0]);
                 }
             }
             
@@ -240,7 +240,7 @@ namespace AutoUpdaterDotNET.Fakes
                 {
                     // Passing null as the instance registers set_Value for every object and not
                     // for one.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)value, typeof(global::AutoUpdaterDotNET.CheckSum), null, "set_Value", typeof(void), new global::System.Type[]{typeof(global::System.String)});
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.CheckSum), null, "set_Value", typeof(void), new global::System.Type[]{typeof(global::System.String)});
                 }
             }
         }

@@ -99,7 +99,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // The one string in the Type array picks the CustomAuthentication(string)
                 // constructor. A null instance means the shim applies to every construction.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)value, typeof(global::AutoUpdaterDotNET.CustomAuthentication), null, ".ctor", typeof(void), new global::System.Type[]{typeof(global::System.String)});
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.CustomAuthentication), null, ".ctor", typeof(void), new global::System.Type[]{typeof(global::System.String)});
             }
         }
         
@@ -118,7 +118,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // This is limited to the wrapped instance through Instance, after Uncurrify adds
                 // the instance parameter.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicInstance((global::System.Delegate)Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.CustomAuthentication, global::System.String>(value), typeof(global::AutoUpdaterDotNET.CustomAuthentication), Instance, "get_HttpRequestHeaderAuthorizationValue", typeof(global::System.String), new global::System.Type[0]);
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.CustomAuthentication, global::System.String>(value), typeof(global::AutoUpdaterDotNET.CustomAuthentication), Instance, "get_HttpRequestHeaderAuthorizationValue", typeof(global::System.String), new global::System.Type[0]);
             }
         }
 
@@ -138,7 +138,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // The empty parameter list makes sure the parameterless ToString is the one
                 // replaced.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.CustomAuthentication, global::System.String>(value), typeof(global::AutoUpdaterDotNET.CustomAuthentication), Instance, "ToString", typeof(global::System.String), new global::System.Type[0]);
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.CustomAuthentication, global::System.String>(value), typeof(global::AutoUpdaterDotNET.CustomAuthentication), Instance, "ToString", typeof(global::System.String), new global::System.Type[0]);
             }
         }
 
@@ -162,7 +162,7 @@ namespace AutoUpdaterDotNET.Fakes
                 {
                     // MakeByRefType matches Apply's ref parameter; without it the method lookup
                     // fails.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)value, typeof(global::AutoUpdaterDotNET.CustomAuthentication), null, "Apply", typeof(void), new global::System.Type[]{typeof(AutoUpdaterDotNET.MyWebClient).MakeByRefType()});
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.CustomAuthentication), null, "Apply", typeof(void), new global::System.Type[]{typeof(AutoUpdaterDotNET.MyWebClient).MakeByRefType()});
                 }
             }
             
@@ -181,7 +181,7 @@ namespace AutoUpdaterDotNET.Fakes
                 {
                     // This must be registered as non-public, because that is how the getter is
                     // declared.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicInstance((global::System.Delegate)value, typeof(global::AutoUpdaterDotNET.CustomAuthentication), null, "get_HttpRequestHeaderAuthorizationValue", typeof(global::System.String), new global::System.Type[0]);
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicInstance(value, typeof(global::AutoUpdaterDotNET.CustomAuthentication), null, "get_HttpRequestHeaderAuthorizationValue", typeof(global::System.String), new global::System.Type[0]);
                 }
             }
 
@@ -200,7 +200,7 @@ namespace AutoUpdaterDotNET.Fakes
                 {
                     // With a null instance, the ToString replacement reaches all
                     // CustomAuthentication objects.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)value, typeof(global::AutoUpdaterDotNET.CustomAuthentication), null, "ToString", typeof(global::System.String), new global::System.Type[0]);
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.CustomAuthentication), null, "ToString", typeof(global::System.String), new global::System.Type[0]);
                 }
             }
         }

@@ -99,7 +99,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // The Type array selects the constructor that takes one string. A null instance
                 // applies the shim to every construction.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)value, typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), null, ".ctor", typeof(void), new global::System.Type[]{typeof(global::System.String)});
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), null, ".ctor", typeof(void), new global::System.Type[]{typeof(global::System.String)});
             }
         }
         
@@ -118,7 +118,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // Uncurrify adds the instance parameter to the parameterless Func so the runtime
                 // can call it as an instance method.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.JsonFilePersistenceProvider, global::System.String>(value), typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), Instance, "get_FileName", typeof(global::System.String), new global::System.Type[0]);
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.JsonFilePersistenceProvider, global::System.String>(value), typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), Instance, "get_FileName", typeof(global::System.String), new global::System.Type[0]);
             }
         }
         
@@ -138,7 +138,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // The string parameter and the void return type identify set_FileName and not the
                 // getter.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.JsonFilePersistenceProvider, global::System.String>(value), typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), Instance, "set_FileName", typeof(void), new global::System.Type[]{typeof(global::System.String)});
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.JsonFilePersistenceProvider, global::System.String>(value), typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), Instance, "set_FileName", typeof(void), new global::System.Type[]{typeof(global::System.String)});
             }
         }
 
@@ -158,7 +158,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // The return type given is Nullable of DateTime. A plain DateTime would not match
                 // the method.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.JsonFilePersistenceProvider, global::System.Nullable<global::System.DateTime>>(value), typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), Instance, "GetRemindLater", typeof(global::System.Nullable<global::System.DateTime>), new global::System.Type[0]);
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.JsonFilePersistenceProvider, global::System.Nullable<global::System.DateTime>>(value), typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), Instance, "GetRemindLater", typeof(global::System.Nullable<global::System.DateTime>), new global::System.Type[0]);
             }
         }
         
@@ -177,7 +177,7 @@ namespace AutoUpdaterDotNET.Fakes
             set
             {
                 // This affects the wrapped instance only, through Instance.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.JsonFilePersistenceProvider, global::System.Version>(value), typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), Instance, "GetSkippedVersion", typeof(global::System.Version), new global::System.Type[0]);
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.JsonFilePersistenceProvider, global::System.Version>(value), typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), Instance, "GetSkippedVersion", typeof(global::System.Version), new global::System.Type[0]);
             }
         }
         
@@ -196,7 +196,7 @@ namespace AutoUpdaterDotNET.Fakes
             set
             {
                 // The return type must be PersistedValues exactly for the lookup to succeed.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.JsonFilePersistenceProvider, global::AutoUpdaterDotNET.PersistedValues>(value), typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), Instance, "get_PersistedValues", typeof(global::AutoUpdaterDotNET.PersistedValues), new global::System.Type[0]);
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.JsonFilePersistenceProvider, global::AutoUpdaterDotNET.PersistedValues>(value), typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), Instance, "get_PersistedValues", typeof(global::AutoUpdaterDotNET.PersistedValues), new global::System.Type[0]);
             }
         }
         
@@ -215,7 +215,7 @@ namespace AutoUpdaterDotNET.Fakes
             set
             {
                 // The one PersistedValues parameter selects the setter overload.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.JsonFilePersistenceProvider, global::AutoUpdaterDotNET.PersistedValues>(value), typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), Instance, "set_PersistedValues", typeof(void), new global::System.Type[]{typeof(global::AutoUpdaterDotNET.PersistedValues)});
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.JsonFilePersistenceProvider, global::AutoUpdaterDotNET.PersistedValues>(value), typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), Instance, "set_PersistedValues", typeof(void), new global::System.Type[]{typeof(global::AutoUpdaterDotNET.PersistedValues)});
             }
         }
         
@@ -235,7 +235,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // The non-generic Uncurrify turns the Action that takes no arguments into one that
                 // takes the instance.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.JsonFilePersistenceProvider>(value), typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), Instance, "ReadFile", typeof(void), new global::System.Type[0]);
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.JsonFilePersistenceProvider>(value), typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), Instance, "ReadFile", typeof(void), new global::System.Type[0]);
             }
         }
         
@@ -255,7 +255,7 @@ namespace AutoUpdaterDotNET.Fakes
             {
                 // Shimming Save on the wrapped instance keeps writes to disk from happening for
                 // that object only.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicInstance((global::System.Delegate)Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.JsonFilePersistenceProvider>(value), typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), Instance, "Save", typeof(void), new global::System.Type[0]);
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.JsonFilePersistenceProvider>(value), typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), Instance, "Save", typeof(void), new global::System.Type[0]);
             }
         }
         
@@ -273,7 +273,7 @@ namespace AutoUpdaterDotNET.Fakes
             set
             {
                 // The parameter type must be Nullable of DateTime to match SetRemindLater.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.JsonFilePersistenceProvider, global::System.Nullable<global::System.DateTime>>(value), typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), Instance, "SetRemindLater", typeof(void), new global::System.Type[]{typeof(global::System.Nullable<global::System.DateTime>)});
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.JsonFilePersistenceProvider, global::System.Nullable<global::System.DateTime>>(value), typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), Instance, "SetRemindLater", typeof(void), new global::System.Type[]{typeof(global::System.Nullable<global::System.DateTime>)});
             }
         }
         
@@ -291,7 +291,7 @@ namespace AutoUpdaterDotNET.Fakes
             set
             {
                 // The Version parameter selects this overload of SetSkippedVersion.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.JsonFilePersistenceProvider, global::System.Version>(value), typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), Instance, "SetSkippedVersion", typeof(void), new global::System.Type[]{typeof(global::System.Version)});
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.JsonFilePersistenceProvider, global::System.Version>(value), typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), Instance, "SetSkippedVersion", typeof(void), new global::System.Type[]{typeof(global::System.Version)});
             }
         }
 
@@ -314,7 +314,7 @@ namespace AutoUpdaterDotNET.Fakes
                 set
                 {
                     // The delegate already takes the instance, so it is registered as it stands.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)value, typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), null, "get_FileName", typeof(global::System.String), new global::System.Type[0]);
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), null, "get_FileName", typeof(global::System.String), new global::System.Type[0]);
                 }
             }
             
@@ -333,7 +333,7 @@ namespace AutoUpdaterDotNET.Fakes
                 {
                     // This redirects set_FileName for all instances while the shim context is
                     // active.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)value, typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), null, "set_FileName", typeof(void), new global::System.Type[]{typeof(global::System.String)});
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), null, "set_FileName", typeof(void), new global::System.Type[]{typeof(global::System.String)});
                 }
             }
 
@@ -352,7 +352,7 @@ namespace AutoUpdaterDotNET.Fakes
                 {
                     // The lookup matches on the name GetRemindLater, a nullable DateTime return
                     // type and no parameters.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)value, typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), null, "GetRemindLater", typeof(global::System.Nullable<global::System.DateTime>), new global::System.Type[0]);
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), null, "GetRemindLater", typeof(global::System.Nullable<global::System.DateTime>), new global::System.Type[0]);
                 }
             }
             
@@ -370,7 +370,7 @@ namespace AutoUpdaterDotNET.Fakes
                 set
                 {
                     // A null instance means the replacement applies to all objects and not to one.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)value, typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), null, "GetSkippedVersion", typeof(global::System.Version), new global::System.Type[0]);
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), null, "GetSkippedVersion", typeof(global::System.Version), new global::System.Type[0]);
                 }
             }
             
@@ -389,7 +389,7 @@ namespace AutoUpdaterDotNET.Fakes
                 set
                 {
                     // The return type given must be PersistedValues.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)value, typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), null, "get_PersistedValues", typeof(global::AutoUpdaterDotNET.PersistedValues), new global::System.Type[0]);
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), null, "get_PersistedValues", typeof(global::AutoUpdaterDotNET.PersistedValues), new global::System.Type[0]);
                 }
             }
             
@@ -408,7 +408,7 @@ namespace AutoUpdaterDotNET.Fakes
                 {
                     // This applies to every instance and selects the setter that takes
                     // PersistedValues.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)value, typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), null, "set_PersistedValues", typeof(void), new global::System.Type[]{typeof(global::AutoUpdaterDotNET.PersistedValues)});
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), null, "set_PersistedValues", typeof(void), new global::System.Type[]{typeof(global::AutoUpdaterDotNET.PersistedValues)});
                 }
             }
             
@@ -427,7 +427,7 @@ namespace AutoUpdaterDotNET.Fakes
                 set
                 {
                     // An empty parameter list and a void return identify ReadFile.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)value, typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), null, "ReadFile", typeof(void), new global::System.Type[0]);
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), null, "ReadFile", typeof(void), new global::System.Type[0]);
                 }
             }
             
@@ -447,7 +447,7 @@ namespace AutoUpdaterDotNET.Fakes
                 {
                     // This registration must be non-public to match how Save is declared. A null
                     // instance makes it cover every provider.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicInstance((global::System.Delegate)value, typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), null, "Save", typeof(void), new global::System.Type[0]);
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicInstance(value, typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), null, "Save", typeof(void), new global::System.Type[0]);
                 }
             }
             
@@ -466,7 +466,7 @@ namespace AutoUpdaterDotNET.Fakes
                 {
                     // The parameter type must be Nullable of DateTime for SetRemindLater to
                     // resolve.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)value, typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), null, "SetRemindLater", typeof(void), new global::System.Type[]{typeof(global::System.Nullable<global::System.DateTime>)});
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), null, "SetRemindLater", typeof(void), new global::System.Type[]{typeof(global::System.Nullable<global::System.DateTime>)});
                 }
             }
             
@@ -485,7 +485,7 @@ namespace AutoUpdaterDotNET.Fakes
                 {
                     // A null instance applies this to all providers, and the Version parameter
                     // selects the method.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance((global::System.Delegate)value, typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), null, "SetSkippedVersion", typeof(void), new global::System.Type[]{typeof(global::System.Version)});
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.JsonFilePersistenceProvider), null, "SetSkippedVersion", typeof(void), new global::System.Type[]{typeof(global::System.Version)});
                 }
             }
         }

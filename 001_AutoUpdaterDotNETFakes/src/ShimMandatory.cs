@@ -59,7 +59,7 @@ namespace AutoUpdaterDotNET.Fakes {
                 // The instance argument is null, so the replacement runs for every Mandatory
                 // constructed while shims are active. It receives the new object as its only
                 // argument.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(value)), typeof(global::AutoUpdaterDotNET.Mandatory), null, ".ctor", typeof(void));
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.Mandatory), null, ".ctor", typeof(void));
             }
         }
         
@@ -70,7 +70,7 @@ namespace AutoUpdaterDotNET.Fakes {
                 // Uncurrify turns the argument-free delegate into one that also takes the
                 // Mandatory instance first, which is the form the runtime calls. The listed return
                 // type has to equal the getter's string type, or no method is matched.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.Mandatory, string>(value))), typeof(global::AutoUpdaterDotNET.Mandatory), this.Instance, "get_MinimumVersion", typeof(string));
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.Mandatory, string>(value), typeof(global::AutoUpdaterDotNET.Mandatory), this.Instance, "get_MinimumVersion", typeof(string));
             }
         }
         
@@ -81,7 +81,7 @@ namespace AutoUpdaterDotNET.Fakes {
                 // For a setter the signature is given as a void return followed by the parameter
                 // type, here string. Changing either part stops the detour from matching
                 // set_MinimumVersion.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.Mandatory, string>(value))), typeof(global::AutoUpdaterDotNET.Mandatory), this.Instance, "set_MinimumVersion", typeof(void), typeof(string));
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.Mandatory, string>(value), typeof(global::AutoUpdaterDotNET.Mandatory), this.Instance, "set_MinimumVersion", typeof(void), typeof(string));
             }
         }
         
@@ -91,7 +91,7 @@ namespace AutoUpdaterDotNET.Fakes {
             set {
                 // The return type is matched as Mode. If the property's type changes, this line
                 // and its AllInstances twin must be updated together.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.Mandatory, AutoUpdaterDotNET.Mode>(value))), typeof(global::AutoUpdaterDotNET.Mandatory), this.Instance, "get_UpdateMode", typeof(AutoUpdaterDotNET.Mode));
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.Mandatory, AutoUpdaterDotNET.Mode>(value), typeof(global::AutoUpdaterDotNET.Mandatory), this.Instance, "get_UpdateMode", typeof(AutoUpdaterDotNET.Mode));
             }
         }
         
@@ -101,7 +101,7 @@ namespace AutoUpdaterDotNET.Fakes {
             set {
                 // The detour only replaces the setter. It does not change what get_UpdateMode
                 // returns unless UpdateModeGet is shimmed as well.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.Mandatory, AutoUpdaterDotNET.Mode>(value))), typeof(global::AutoUpdaterDotNET.Mandatory), this.Instance, "set_UpdateMode", typeof(void), typeof(AutoUpdaterDotNET.Mode));
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.Mandatory, AutoUpdaterDotNET.Mode>(value), typeof(global::AutoUpdaterDotNET.Mandatory), this.Instance, "set_UpdateMode", typeof(void), typeof(AutoUpdaterDotNET.Mode));
             }
         }
         
@@ -111,7 +111,7 @@ namespace AutoUpdaterDotNET.Fakes {
             set {
                 // The detour is scoped to this.Instance, so other Mandatory objects keep their
                 // real get_Value.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.Mandatory, bool>(value))), typeof(global::AutoUpdaterDotNET.Mandatory), this.Instance, "get_Value", typeof(bool));
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.Mandatory, bool>(value), typeof(global::AutoUpdaterDotNET.Mandatory), this.Instance, "get_Value", typeof(bool));
             }
         }
         
@@ -121,7 +121,7 @@ namespace AutoUpdaterDotNET.Fakes {
             set {
                 // A detour here replaces the real setter. If the replacement never stores the
                 // value, a later read of Value will not see it.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.Mandatory, bool>(value))), typeof(global::AutoUpdaterDotNET.Mandatory), this.Instance, "set_Value", typeof(void), typeof(bool));
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.Mandatory, bool>(value), typeof(global::AutoUpdaterDotNET.Mandatory), this.Instance, "set_Value", typeof(void), typeof(bool));
             }
         }
         
@@ -137,7 +137,7 @@ namespace AutoUpdaterDotNET.Fakes {
                     // The instance argument is null, so this detour covers every Mandatory object.
                     // Per-instance detours set through a ShimMandatory instance are separate from
                     // this one.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(value)), typeof(global::AutoUpdaterDotNET.Mandatory), null, "get_MinimumVersion", typeof(string));
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.Mandatory), null, "get_MinimumVersion", typeof(string));
                 }
             }
             
@@ -147,7 +147,7 @@ namespace AutoUpdaterDotNET.Fakes {
                 set {
                     // The replacement receives the target object and the new string. Any storing
                     // of the value is left to the delegate.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(value)), typeof(global::AutoUpdaterDotNET.Mandatory), null, "set_MinimumVersion", typeof(void), typeof(string));
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.Mandatory), null, "set_MinimumVersion", typeof(void), typeof(string));
                 }
             }
             
@@ -157,7 +157,7 @@ namespace AutoUpdaterDotNET.Fakes {
                 set {
                     // The signature lists only the return type Mode, because the getter takes no
                     // parameters apart from the instance.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(value)), typeof(global::AutoUpdaterDotNET.Mandatory), null, "get_UpdateMode", typeof(AutoUpdaterDotNET.Mode));
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.Mandatory), null, "get_UpdateMode", typeof(AutoUpdaterDotNET.Mode));
                 }
             }
             
@@ -167,7 +167,7 @@ namespace AutoUpdaterDotNET.Fakes {
                 set {
                     // If the replacement ignores the value, UpdateMode writes have no effect for
                     // every instance.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(value)), typeof(global::AutoUpdaterDotNET.Mandatory), null, "set_UpdateMode", typeof(void), typeof(AutoUpdaterDotNET.Mode));
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.Mandatory), null, "set_UpdateMode", typeof(void), typeof(AutoUpdaterDotNET.Mode));
                 }
             }
             
@@ -177,7 +177,7 @@ namespace AutoUpdaterDotNET.Fakes {
                 set {
                     // The type-wide replacement of get_Value affects every Mandatory the code
                     // under test reads.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(value)), typeof(global::AutoUpdaterDotNET.Mandatory), null, "get_Value", typeof(bool));
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.Mandatory), null, "get_Value", typeof(bool));
                 }
             }
             
@@ -187,7 +187,7 @@ namespace AutoUpdaterDotNET.Fakes {
                 set {
                     // The signature is listed as void with a bool parameter, and it has to match
                     // set_Value exactly.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(value)), typeof(global::AutoUpdaterDotNET.Mandatory), null, "set_Value", typeof(void), typeof(bool));
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.Mandatory), null, "set_Value", typeof(void), typeof(bool));
                 }
             }
         }

@@ -82,7 +82,7 @@ namespace AutoUpdaterDotNET.Fakes {
             // runs this replacement instead of its constructor body.
             [Microsoft.QualityTools.Testing.Fakes.Shims.ShimMethod(".ctor", 20)]
             set {
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(value)), typeof(global::AutoUpdaterDotNET.MyWebClient), null, ".ctor", typeof(void));
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.MyWebClient), null, ".ctor", typeof(void));
             }
         }
         
@@ -94,7 +94,7 @@ namespace AutoUpdaterDotNET.Fakes {
             set {
                 // The parameter types are given in order as WebRequest and then IAsyncResult. This
                 // selects the asynchronous overload, not the single-argument one.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicInstance(((System.Delegate)(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.MyWebClient, System.Net.WebRequest, System.IAsyncResult, System.Net.WebResponse>(value))), typeof(global::AutoUpdaterDotNET.MyWebClient), this.Instance, "GetWebResponse", typeof(System.Net.WebResponse), typeof(System.Net.WebRequest), typeof(System.IAsyncResult));
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.MyWebClient, System.Net.WebRequest, System.IAsyncResult, System.Net.WebResponse>(value), typeof(global::AutoUpdaterDotNET.MyWebClient), this.Instance, "GetWebResponse", typeof(System.Net.WebResponse), typeof(System.Net.WebRequest), typeof(System.IAsyncResult));
             }
         }
         
@@ -107,7 +107,7 @@ namespace AutoUpdaterDotNET.Fakes {
                 set {
                     // The type-wide detour takes the client as its first argument. It returns the
                     // WebResponse that callers of every MyWebClient will receive.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicInstance(((System.Delegate)(value)), typeof(global::AutoUpdaterDotNET.MyWebClient), null, "GetWebResponse", typeof(System.Net.WebResponse), typeof(System.Net.WebRequest), typeof(System.IAsyncResult));
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicInstance(value, typeof(global::AutoUpdaterDotNET.MyWebClient), null, "GetWebResponse", typeof(System.Net.WebResponse), typeof(System.Net.WebRequest), typeof(System.IAsyncResult));
                 }
             }
         }

@@ -66,7 +66,7 @@ namespace AutoUpdaterDotNET.Fakes {
             set {
                 // The instance argument is null, so every object built through that constructor
                 // runs the replacement. It receives the new object and both strings.
-                global::Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((global::System.Delegate)(value)), typeof(global::AutoUpdaterDotNET.NetworkAuthentication), null, ".ctor", typeof(void), typeof(string), typeof(string));
+                global::Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.NetworkAuthentication), null, ".ctor", typeof(void), typeof(string), typeof(string));
             }
         }
         
@@ -78,7 +78,7 @@ namespace AutoUpdaterDotNET.Fakes {
             set {
                 // Only this.Instance is affected. A test can therefore supply a password for one
                 // object without changing others.
-                global::Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicInstance(((global::System.Delegate)(global::Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.NetworkAuthentication, string>(value))), typeof(global::AutoUpdaterDotNET.NetworkAuthentication), this.Instance, "get_Password", typeof(string));
+                global::Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicInstance(global::Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.NetworkAuthentication, string>(value), typeof(global::AutoUpdaterDotNET.NetworkAuthentication), this.Instance, "get_Password", typeof(string));
             }
         }
         
@@ -87,7 +87,7 @@ namespace AutoUpdaterDotNET.Fakes {
             [global::Microsoft.QualityTools.Testing.Fakes.Shims.ShimMethodAttribute("get_Username", 36)]
             set {
                 // The getter for one instance returns whatever the delegate gives, including null.
-                global::Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicInstance(((global::System.Delegate)(global::Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.NetworkAuthentication, string>(value))), typeof(global::AutoUpdaterDotNET.NetworkAuthentication), this.Instance, "get_Username", typeof(string));
+                global::Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicInstance(global::Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.NetworkAuthentication, string>(value), typeof(global::AutoUpdaterDotNET.NetworkAuthentication), this.Instance, "get_Username", typeof(string));
             }
         }
         
@@ -103,7 +103,7 @@ namespace AutoUpdaterDotNET.Fakes {
                     // MakeByRefType makes the listed parameter match the ref MyWebClient
                     // signature. Without it the lookup finds no method. The delegate can replace
                     // the caller's client.
-                    global::Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((global::System.Delegate)(value)), typeof(global::AutoUpdaterDotNET.NetworkAuthentication), null, "Apply", typeof(void), typeof(global::AutoUpdaterDotNET.MyWebClient).MakeByRefType());
+                    global::Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.NetworkAuthentication), null, "Apply", typeof(void), typeof(global::AutoUpdaterDotNET.MyWebClient).MakeByRefType());
                 }
             }
             
@@ -113,7 +113,7 @@ namespace AutoUpdaterDotNET.Fakes {
                 set {
                     // The type-wide Password getter covers every NetworkAuthentication and
                     // receives the object as its first argument.
-                    global::Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicInstance(((global::System.Delegate)(value)), typeof(global::AutoUpdaterDotNET.NetworkAuthentication), null, "get_Password", typeof(string));
+                    global::Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicInstance(value, typeof(global::AutoUpdaterDotNET.NetworkAuthentication), null, "get_Password", typeof(string));
                 }
             }
             
@@ -122,7 +122,7 @@ namespace AutoUpdaterDotNET.Fakes {
                 [global::Microsoft.QualityTools.Testing.Fakes.Shims.ShimMethodAttribute("get_Username", 36)]
                 set {
                     // It is registered as non-public, matching the instance-level Username detour.
-                    global::Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicInstance(((global::System.Delegate)(value)), typeof(global::AutoUpdaterDotNET.NetworkAuthentication), null, "get_Username", typeof(string));
+                    global::Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimNonPublicInstance(value, typeof(global::AutoUpdaterDotNET.NetworkAuthentication), null, "get_Username", typeof(string));
                 }
             }
         }

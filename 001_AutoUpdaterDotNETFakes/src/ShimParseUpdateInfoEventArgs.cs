@@ -53,7 +53,7 @@ namespace AutoUpdaterDotNET.Fakes {
                 // The instance argument is null, so every object built through that constructor is
                 // affected. If the replacement does not store the string, get_RemoteData will not
                 // hold it unless that getter is shimmed too.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(value)), typeof(global::AutoUpdaterDotNET.ParseUpdateInfoEventArgs), null, ".ctor", typeof(void), typeof(string));
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.ParseUpdateInfoEventArgs), null, ".ctor", typeof(void), typeof(string));
             }
         }
         
@@ -62,7 +62,7 @@ namespace AutoUpdaterDotNET.Fakes {
             [Microsoft.QualityTools.Testing.Fakes.Shims.ShimMethod("get_RemoteData", 20)]
             set {
                 // This replaces the remote data read for one object only.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.ParseUpdateInfoEventArgs, string>(value))), typeof(global::AutoUpdaterDotNET.ParseUpdateInfoEventArgs), this.Instance, "get_RemoteData", typeof(string));
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.ParseUpdateInfoEventArgs, string>(value), typeof(global::AutoUpdaterDotNET.ParseUpdateInfoEventArgs), this.Instance, "get_RemoteData", typeof(string));
             }
         }
         
@@ -71,7 +71,7 @@ namespace AutoUpdaterDotNET.Fakes {
             [Microsoft.QualityTools.Testing.Fakes.Shims.ShimMethod("get_UpdateInfo", 20)]
             set {
                 // The return type has to be UpdateInfoEventArgs exactly for the getter to match.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.ParseUpdateInfoEventArgs, AutoUpdaterDotNET.UpdateInfoEventArgs>(value))), typeof(global::AutoUpdaterDotNET.ParseUpdateInfoEventArgs), this.Instance, "get_UpdateInfo", typeof(AutoUpdaterDotNET.UpdateInfoEventArgs));
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.ParseUpdateInfoEventArgs, AutoUpdaterDotNET.UpdateInfoEventArgs>(value), typeof(global::AutoUpdaterDotNET.ParseUpdateInfoEventArgs), this.Instance, "get_UpdateInfo", typeof(AutoUpdaterDotNET.UpdateInfoEventArgs));
             }
         }
         
@@ -81,7 +81,7 @@ namespace AutoUpdaterDotNET.Fakes {
             set {
                 // If the replacement discards the value, a later UpdateInfo read returns nothing
                 // new unless UpdateInfoGet is also shimmed.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.ParseUpdateInfoEventArgs, AutoUpdaterDotNET.UpdateInfoEventArgs>(value))), typeof(global::AutoUpdaterDotNET.ParseUpdateInfoEventArgs), this.Instance, "set_UpdateInfo", typeof(void), typeof(AutoUpdaterDotNET.UpdateInfoEventArgs));
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.ParseUpdateInfoEventArgs, AutoUpdaterDotNET.UpdateInfoEventArgs>(value), typeof(global::AutoUpdaterDotNET.ParseUpdateInfoEventArgs), this.Instance, "set_UpdateInfo", typeof(void), typeof(AutoUpdaterDotNET.UpdateInfoEventArgs));
             }
         }
         
@@ -94,7 +94,7 @@ namespace AutoUpdaterDotNET.Fakes {
                 set {
                     // Every ParseUpdateInfoEventArgs returns this delegate's result for
                     // RemoteData.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(value)), typeof(global::AutoUpdaterDotNET.ParseUpdateInfoEventArgs), null, "get_RemoteData", typeof(string));
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.ParseUpdateInfoEventArgs), null, "get_RemoteData", typeof(string));
                 }
             }
             
@@ -103,7 +103,7 @@ namespace AutoUpdaterDotNET.Fakes {
                 [Microsoft.QualityTools.Testing.Fakes.Shims.ShimMethod("get_UpdateInfo", 20)]
                 set {
                     // The type-wide getter takes the event-args object as its first argument.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(value)), typeof(global::AutoUpdaterDotNET.ParseUpdateInfoEventArgs), null, "get_UpdateInfo", typeof(AutoUpdaterDotNET.UpdateInfoEventArgs));
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.ParseUpdateInfoEventArgs), null, "get_UpdateInfo", typeof(AutoUpdaterDotNET.UpdateInfoEventArgs));
                 }
             }
             
@@ -112,7 +112,7 @@ namespace AutoUpdaterDotNET.Fakes {
                 [Microsoft.QualityTools.Testing.Fakes.Shims.ShimMethod("set_UpdateInfo", 20)]
                 set {
                     // The signature is listed as void with an UpdateInfoEventArgs parameter.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(value)), typeof(global::AutoUpdaterDotNET.ParseUpdateInfoEventArgs), null, "set_UpdateInfo", typeof(void), typeof(AutoUpdaterDotNET.UpdateInfoEventArgs));
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.ParseUpdateInfoEventArgs), null, "set_UpdateInfo", typeof(void), typeof(AutoUpdaterDotNET.UpdateInfoEventArgs));
                 }
             }
         }

@@ -52,7 +52,7 @@ namespace AutoUpdaterDotNET.Fakes {
             // instead of its constructor body.
             [Microsoft.QualityTools.Testing.Fakes.Shims.ShimMethod(".ctor", 20)]
             set {
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(value)), typeof(global::AutoUpdaterDotNET.PersistedValues), null, ".ctor", typeof(void));
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.PersistedValues), null, ".ctor", typeof(void));
             }
         }
         
@@ -62,7 +62,7 @@ namespace AutoUpdaterDotNET.Fakes {
             set {
                 // The type is matched as Nullable of DateTime, not DateTime. A delegate returning
                 // null stands for no stored date.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.PersistedValues, System.Nullable<System.DateTime>>(value))), typeof(global::AutoUpdaterDotNET.PersistedValues), this.Instance, "get_RemindLaterAt", typeof(System.Nullable<System.DateTime>));
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.PersistedValues, System.Nullable<System.DateTime>>(value), typeof(global::AutoUpdaterDotNET.PersistedValues), this.Instance, "get_RemindLaterAt", typeof(System.Nullable<System.DateTime>));
             }
         }
         
@@ -72,7 +72,7 @@ namespace AutoUpdaterDotNET.Fakes {
             set {
                 // The setter also takes the nullable type, so a test can observe null being
                 // written.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.PersistedValues, System.Nullable<System.DateTime>>(value))), typeof(global::AutoUpdaterDotNET.PersistedValues), this.Instance, "set_RemindLaterAt", typeof(void), typeof(System.Nullable<System.DateTime>));
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.PersistedValues, System.Nullable<System.DateTime>>(value), typeof(global::AutoUpdaterDotNET.PersistedValues), this.Instance, "set_RemindLaterAt", typeof(void), typeof(System.Nullable<System.DateTime>));
             }
         }
         
@@ -81,7 +81,7 @@ namespace AutoUpdaterDotNET.Fakes {
             [Microsoft.QualityTools.Testing.Fakes.Shims.ShimMethod("get_SkippedVersion", 20)]
             set {
                 // The getter returns a Version, and null is a possible result from the delegate.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.PersistedValues, System.Version>(value))), typeof(global::AutoUpdaterDotNET.PersistedValues), this.Instance, "get_SkippedVersion", typeof(System.Version));
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.PersistedValues, System.Version>(value), typeof(global::AutoUpdaterDotNET.PersistedValues), this.Instance, "get_SkippedVersion", typeof(System.Version));
             }
         }
         
@@ -91,7 +91,7 @@ namespace AutoUpdaterDotNET.Fakes {
             set {
                 // If the replacement does not keep the value, a later SkippedVersion read will not
                 // see it.
-                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.PersistedValues, System.Version>(value))), typeof(global::AutoUpdaterDotNET.PersistedValues), this.Instance, "set_SkippedVersion", typeof(void), typeof(System.Version));
+                Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(Microsoft.QualityTools.Testing.Fakes.FakesExtensions.Uncurrify<global::AutoUpdaterDotNET.PersistedValues, System.Version>(value), typeof(global::AutoUpdaterDotNET.PersistedValues), this.Instance, "set_SkippedVersion", typeof(void), typeof(System.Version));
             }
         }
         
@@ -103,7 +103,7 @@ namespace AutoUpdaterDotNET.Fakes {
                 [Microsoft.QualityTools.Testing.Fakes.Shims.ShimMethod("get_RemindLaterAt", 20)]
                 set {
                     // Every PersistedValues returns this delegate's date.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(value)), typeof(global::AutoUpdaterDotNET.PersistedValues), null, "get_RemindLaterAt", typeof(System.Nullable<System.DateTime>));
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.PersistedValues), null, "get_RemindLaterAt", typeof(System.Nullable<System.DateTime>));
                 }
             }
             
@@ -112,7 +112,7 @@ namespace AutoUpdaterDotNET.Fakes {
                 [Microsoft.QualityTools.Testing.Fakes.Shims.ShimMethod("set_RemindLaterAt", 20)]
                 set {
                     // The type-wide setter receives the object and the nullable date.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(value)), typeof(global::AutoUpdaterDotNET.PersistedValues), null, "set_RemindLaterAt", typeof(void), typeof(System.Nullable<System.DateTime>));
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.PersistedValues), null, "set_RemindLaterAt", typeof(void), typeof(System.Nullable<System.DateTime>));
                 }
             }
             
@@ -121,7 +121,7 @@ namespace AutoUpdaterDotNET.Fakes {
                 [Microsoft.QualityTools.Testing.Fakes.Shims.ShimMethod("get_SkippedVersion", 20)]
                 set {
                     // Every PersistedValues reports this delegate's skipped version.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(value)), typeof(global::AutoUpdaterDotNET.PersistedValues), null, "get_SkippedVersion", typeof(System.Version));
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.PersistedValues), null, "get_SkippedVersion", typeof(System.Version));
                 }
             }
             
@@ -131,7 +131,7 @@ namespace AutoUpdaterDotNET.Fakes {
                 set {
                     // The signature is listed as void with a Version parameter, and it must match
                     // set_SkippedVersion exactly.
-                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(((System.Delegate)(value)), typeof(global::AutoUpdaterDotNET.PersistedValues), null, "set_SkippedVersion", typeof(void), typeof(System.Version));
+                    Microsoft.QualityTools.Testing.Fakes.Shims.ShimRuntime.SetShimPublicInstance(value, typeof(global::AutoUpdaterDotNET.PersistedValues), null, "set_SkippedVersion", typeof(void), typeof(System.Version));
                 }
             }
         }
