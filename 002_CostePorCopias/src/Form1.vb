@@ -134,7 +134,7 @@ Public Class Form1
         Try
             ' Downloads a chromedriver that matches the local Chrome before a session is created.
             Call New WebDriverManager.DriverManager().SetUpDriver(
-            New WebDriverManager.DriverConfigs.Impl.ChromeConfig(), "Latest",
+            New WebDriverManager.DriverConfigs.Impl.ChromeConfig(), WebDriverManager.Helpers.VersionResolveStrategy.Latest,
             WebDriverManager.Helpers.Architecture.Auto
             )
 
